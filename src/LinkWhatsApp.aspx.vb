@@ -1,0 +1,7 @@
+''' <summary>
+''' AutoEventWireup is off, so page events need Handles; lblwalogin fills the help box.
+''' </summary>
+Public Class LinkWhatsApp
+    Inherits System.Web.UI.Page
+
+End Class
