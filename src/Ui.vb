@@ -1,0 +1,16 @@
+''' <summary>Small page helpers every page shares.</summary>
+Public Module Ui
+
+    ''' <summary>
+    ''' Sets a control's CSS display (e.g. "none", "block", "flex"). The old value is removed first:
+    ''' under Mono, assigning a style that the control already has keeps the old value.
+    ''' </summary>
+    Public Sub SetDisplay(control As Control, value As String)
+        Dim style As CssStyleCollection = Nothing
+        If TypeOf control Is WebControl Then style = DirectCast(control, WebControl).Style
+        If TypeOf control Is HtmlControl Then style = DirectCast(control, HtmlControl).Style
+        If style Is Nothing Then Return
+        style.Remove("display")
+        style.Add("display", value)
+    End Sub
+End Module

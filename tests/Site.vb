@@ -1,0 +1,132 @@
+Imports System.Net
+Imports System.Net.Http
+Imports System.Text.RegularExpressions
+Imports System.Xml.Linq
+Imports Npgsql
+
+''' <summary>A page as the browser got it, with the values its form would post.</summary>
+Public Class Page
+    Public Property Url As Uri
+    Public Property Html As String
+    Public Property Fields As New Dictionary(Of String, String)
+    Public Property ContentType As String
+    Public Property Bytes As Byte()
+    Public Property Location As Uri
+
+    ''' <summary>The text of the element with this id (tags removed, entities decoded).</summary>
+    Public Function Text(id As String) As String
+        Dim m = Regex.Match(Html, "<(\w+)[^>]*\bid=""" & Regex.Escape(id) & """[^>]*>(.*?)</\1>", RegexOptions.Singleline)
+        Return If(m.Success, WebUtility.HtmlDecode(Regex.Replace(m.Groups(2).Value, "<[^>]+>", "")).Trim(), Nothing)
+    End Function
+
+    ''' <summary>The page's visible text, tags removed.</summary>
+    Public ReadOnly Property Plain As String
+        Get
+            Return WebUtility.HtmlDecode(Regex.Replace(Regex.Replace(Html, "<script.*?</script>", "", RegexOptions.Singleline), "<[^>]+>", " "))
+        End Get
+    End Property
+End Class
+
+''' <summary>A browser: keeps cookies, follows redirects, posts forms back as ASP.NET expects.</summary>
+Public Class Browser
+    Private ReadOnly client As HttpClient
+    Public Shared ReadOnly BaseUrl As New Uri(If(Environment.GetEnvironmentVariable("CRM_URL"), "http://127.0.0.1:8080/"))
+
+    ''' <summary>With followRedirects off, a redirect is returned as it is: see Page.Location.</summary>
+    Public Sub New(Optional followRedirects As Boolean = True)
+        client = New HttpClient(New HttpClientHandler() With {.CookieContainer = New CookieContainer(), .AllowAutoRedirect = followRedirects}) With {.Timeout = TimeSpan.FromSeconds(120)}
+    End Sub
+
+    Public Function [Get](path As String) As Page
+        Return Read(client.GetAsync(New Uri(BaseUrl, path)).Result)
+    End Function
+
+    ''' <summary>Posts the page's form back: its own values, then the changes, then the clicked button.</summary>
+    Public Function Post(page As Page, Optional changes As Dictionary(Of String, String) = Nothing, Optional button As String = Nothing,
+                         Optional eventTarget As String = "", Optional eventArgument As String = "") As Page
+        Dim values As New Dictionary(Of String, String)(page.Fields)
+        If changes IsNot Nothing Then
+            For Each change In changes
+                If change.Value Is Nothing Then values.Remove(change.Key) Else values(change.Key) = change.Value
+            Next
+        End If
+        values("__EVENTTARGET") = eventTarget
+        values("__EVENTARGUMENT") = eventArgument
+        If button IsNot Nothing Then values(button) = Site.ButtonValue(page, button)
+        Dim action = Regex.Match(page.Html, "<form[^>]*action=""([^""]*)""")
+        Dim target = If(action.Success, New Uri(page.Url, WebUtility.HtmlDecode(action.Groups(1).Value)), page.Url)
+        Return Read(client.PostAsync(target, New FormUrlEncodedContent(values)).Result)
+    End Function
+
+    Private Function Read(response As HttpResponseMessage) As Page
+        Dim page As New Page With {.Url = response.RequestMessage.RequestUri, .Bytes = response.Content.ReadAsByteArrayAsync().Result,
+            .ContentType = If(response.Content.Headers.ContentType?.MediaType, "")}
+        page.Html = Text.Encoding.UTF8.GetString(page.Bytes)
+        page.Location = response.Headers.Location
+        If CInt(response.StatusCode) >= 400 Then Throw New Exception($"{response.StatusCode} from {page.Url}: {page.Plain}")
+        Site.ReadFields(page)
+        Return page
+    End Function
+End Class
+
+''' <summary>What the tests share: the site's database and the form parsing.</summary>
+Public Module Site
+    Private ReadOnly Property ConnectionString As String
+        Get
+            Dim config = XDocument.Load(IO.Path.Combine(AppContext.BaseDirectory, "../../../../src/web.config"))
+            Return config.Descendants("connectionStrings").Elements("add").First().Attribute("connectionString").Value
+        End Get
+    End Property
+
+    ''' <summary>Runs SQL on the site's database (@p0, @p1 ... are the values); returns the first value.</summary>
+    Public Function Sql(text As String, ParamArray values As Object()) As Object
+        Using connection As New NpgsqlConnection(ConnectionString)
+            connection.Open()
+            Using cmd As New NpgsqlCommand(text, connection)
+                For i = 0 To values.Length - 1
+                    cmd.Parameters.AddWithValue("p" & i, If(values(i), DBNull.Value))
+                Next
+                Return cmd.ExecuteScalar()
+            End Using
+        End Using
+    End Function
+
+    ''' <summary>A name no other test run used.</summary>
+    Public Function Unique(prefix As String) As String
+        Return prefix & Guid.NewGuid().ToString("N").Substring(0, 8)
+    End Function
+
+    Friend Sub ReadFields(page As Page)
+        Dim form = Regex.Match(page.Html, "<form.*?</form>", RegexOptions.Singleline)
+        Dim html = If(form.Success, form.Value, page.Html)
+        For Each input As Match In Regex.Matches(html, "<input\b[^>]*>", RegexOptions.IgnoreCase)
+            Dim tag = input.Value
+            Dim name = Attr(tag, "name"), type = If(Attr(tag, "type"), "text").ToLower()
+            If name Is Nothing OrElse type = "submit" OrElse type = "button" OrElse type = "image" OrElse type = "file" Then Continue For
+            If (type = "checkbox" OrElse type = "radio") AndAlso Not Regex.IsMatch(tag, "\bchecked\b") Then Continue For
+            page.Fields(name) = If(Attr(tag, "value"), If(type = "checkbox", "on", ""))
+        Next
+        For Each sel As Match In Regex.Matches(html, "<select\b([^>]*)>(.*?)</select>", RegexOptions.Singleline Or RegexOptions.IgnoreCase)
+            Dim name = Attr(sel.Groups(1).Value, "name")
+            If name Is Nothing Then Continue For
+            Dim options = Regex.Matches(sel.Groups(2).Value, "<option\b([^>]*)>(.*?)</option>", RegexOptions.Singleline)
+            Dim chosen = options.Cast(Of Match)().FirstOrDefault(Function(o) Regex.IsMatch(o.Groups(1).Value, "\bselected\b"))
+            If chosen Is Nothing Then chosen = options.Cast(Of Match)().FirstOrDefault()
+            If chosen IsNot Nothing Then page.Fields(name) = If(Attr(chosen.Groups(1).Value, "value"), WebUtility.HtmlDecode(chosen.Groups(2).Value))
+        Next
+        For Each area As Match In Regex.Matches(html, "<textarea\b([^>]*)>(.*?)</textarea>", RegexOptions.Singleline)
+            Dim name = Attr(area.Groups(1).Value, "name")
+            If name IsNot Nothing Then page.Fields(name) = WebUtility.HtmlDecode(area.Groups(2).Value)
+        Next
+    End Sub
+
+    Friend Function ButtonValue(page As Page, name As String) As String
+        Dim m = Regex.Match(page.Html, "<input\b[^>]*\bname=""" & Regex.Escape(name) & """[^>]*>")
+        Return If(m.Success, If(Attr(m.Value, "value"), ""), "")
+    End Function
+
+    Private Function Attr(tag As String, name As String) As String
+        Dim m = Regex.Match(tag, "\b" & name & "=""([^""]*)""", RegexOptions.IgnoreCase)
+        Return If(m.Success, WebUtility.HtmlDecode(m.Groups(1).Value), Nothing)
+    End Function
+End Module
