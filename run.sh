@@ -62,7 +62,7 @@ start() {
     start_db
     for server in "$RUN"/*Server/*Server.dll; do
         [ -e "$server" ] || continue
-        nohup dotnet "$server" >"$RUN/$(basename "$server" .dll).log" 2>&1 &
+        nohup dotnet "$server" "$SRC/web.config" >"$RUN/$(basename "$server" .dll).log" 2>&1 &
         echo $! >>"$RUN/pids"
     done
     PATH="$ROOT/stubs:$PATH" nohup fastcgi-mono-server4 /applications=/:"$SRC" /socket=tcp:127.0.0.1:$FCGI_PORT \

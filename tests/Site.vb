@@ -32,9 +32,12 @@ Public Class Browser
     Private ReadOnly client As HttpClient
     Public Shared ReadOnly BaseUrl As New Uri(If(Environment.GetEnvironmentVariable("CRM_URL"), "http://127.0.0.1:8080/"))
 
-    ''' <summary>With followRedirects off, a redirect is returned as it is: see Page.Location.</summary>
+    ''' <summary>With FollowRedirects off, a redirect is returned as it is: see Page.Location.</summary>
+    Public Property FollowRedirects As Boolean
+
     Public Sub New(Optional followRedirects As Boolean = True)
-        client = New HttpClient(New HttpClientHandler() With {.CookieContainer = New CookieContainer(), .AllowAutoRedirect = followRedirects}) With {.Timeout = TimeSpan.FromSeconds(120)}
+        Me.FollowRedirects = followRedirects
+        client = New HttpClient(New HttpClientHandler() With {.CookieContainer = New CookieContainer(), .AllowAutoRedirect = False}) With {.Timeout = TimeSpan.FromSeconds(120)}
     End Sub
 
     Public Function [Get](path As String) As Page
@@ -62,7 +65,8 @@ Public Class Browser
         Dim page As New Page With {.Url = response.RequestMessage.RequestUri, .Bytes = response.Content.ReadAsByteArrayAsync().Result,
             .ContentType = If(response.Content.Headers.ContentType?.MediaType, "")}
         page.Html = Text.Encoding.UTF8.GetString(page.Bytes)
-        page.Location = response.Headers.Location
+        page.Location = If(response.Headers.Location Is Nothing, Nothing, New Uri(page.Url, response.Headers.Location))
+        If page.Location IsNot Nothing AndAlso FollowRedirects Then Return Read(client.GetAsync(page.Location).Result)
         If CInt(response.StatusCode) >= 400 Then Throw New Exception($"{response.StatusCode} from {page.Url}: {page.Plain}")
         Site.ReadFields(page)
         Return page
@@ -89,6 +93,27 @@ Public Module Site
                 Return cmd.ExecuteScalar()
             End Using
         End Using
+    End Function
+
+    ''' <summary>A new company with one financial year (April to March, holding today); returns its number.</summary>
+    Public Function NewCompany(Optional name As String = Nothing) As Integer
+        Dim companyNo = CInt(Sql("insert into company (field02) values (@p0) returning field01", If(name, Unique("Company "))))
+        Dim from = New Date(If(Today.Month >= 4, Today.Year, Today.Year - 1), 4, 1)
+        Sql("insert into years (companyno, field02, field03) values (@p0, @p1, @p2)", companyNo, from, from.AddYears(1).AddDays(-1))
+        Return companyNo
+    End Function
+
+    ''' <summary>A browser logged in as a new user (no role, so every page) with the company open.</summary>
+    Public Function OpenCompany(companyNo As Integer) As Browser
+        Dim name = Unique("user")
+        Sql("insert into users (username, password) values (@p0, 'secret')", name)
+        Dim browser As New Browser(followRedirects:=False)
+        browser.Post(browser.Get("LOGIN.aspx"), New Dictionary(Of String, String) From {{"txtUser", name}, {"txtPass", "secret"}}, "btnLogin")
+        Dim page = browser.Get("CompanyList.aspx")
+        Dim row = Regex.Match(page.Html, "<td>" & companyNo & "</td>.*?__doPostBack\((?:&#39;|')([^&']+)", RegexOptions.Singleline)
+        browser.Post(page, eventTarget:=row.Groups(1).Value)
+        browser.FollowRedirects = True
+        Return browser
     End Function
 
     ''' <summary>A name no other test run used.</summary>
