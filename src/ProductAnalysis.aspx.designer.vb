@@ -252,9 +252,9 @@ Partial Public Class productanalysis
     '''<remarks>
     '''Auto-generated property.
     '''</remarks>
-    Public Shadows ReadOnly Property Master() As CRMREPORT.SiteMasterPage
+    Public Shadows ReadOnly Property Master() As CRMREPORT.MasterPage
         Get
-            Return CType(MyBase.Master, CRMREPORT.SiteMasterPage)
+            Return CType(MyBase.Master, CRMREPORT.MasterPage)
         End Get
     End Property
 End Class

@@ -13,4 +13,9 @@ Public Module Ui
         style.Remove("display")
         style.Add("display", value)
     End Sub
+
+    ''' <summary>Shows a message box when the page loads in the browser.</summary>
+    Public Sub Alert(page As Page, message As String)
+        ScriptManager.RegisterStartupScript(page, page.GetType(), "alert", "alert('" & HttpUtility.JavaScriptStringEncode(message) & "');", True)
+    End Sub
 End Module

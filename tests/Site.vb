@@ -15,8 +15,20 @@ Public Class Page
 
     ''' <summary>The text of the element with this id (tags removed, entities decoded).</summary>
     Public Function Text(id As String) As String
-        Dim m = Regex.Match(Html, "<(\w+)[^>]*\bid=""" & Regex.Escape(id) & """[^>]*>(.*?)</\1>", RegexOptions.Singleline)
+        Dim m = Regex.Match(Html, "<(\w+)[^>]*\bid=""(?:\w+_)?" & Regex.Escape(id) & """[^>]*>(.*?)</\1>", RegexOptions.Singleline)
         Return If(m.Success, WebUtility.HtmlDecode(Regex.Replace(m.Groups(2).Value, "<[^>]+>", "")).Trim(), Nothing)
+    End Function
+
+    ''' <summary>
+    ''' The posted name of a control given by its ID (e.g. "txtDate" is "ctl00$ContentPlaceHolder1$txtDate"
+    ''' inside the master); a name with "$" or one the page doesn't hold is kept as it is.
+    ''' </summary>
+    Public Function FullName(id As String) As String
+        If id.Contains("$") Then Return id
+        Dim m = Regex.Match(Html, "name=""((?:[\w]+\$)*" & Regex.Escape(id) & ")""")
+        If m.Success Then Return m.Groups(1).Value
+        m = Regex.Match(Html, "__doPostBack\((?:&#39;|')((?:[\w]+\$)*" & Regex.Escape(id) & ")(?:&#39;|')")
+        Return If(m.Success, m.Groups(1).Value, id)
     End Function
 
     ''' <summary>The page's visible text, tags removed.</summary>
@@ -50,12 +62,13 @@ Public Class Browser
         Dim values As New Dictionary(Of String, String)(page.Fields)
         If changes IsNot Nothing Then
             For Each change In changes
-                If change.Value Is Nothing Then values.Remove(change.Key) Else values(change.Key) = change.Value
+                Dim name = page.FullName(change.Key)
+                If change.Value Is Nothing Then values.Remove(name) Else values(name) = change.Value
             Next
         End If
-        values("__EVENTTARGET") = eventTarget
+        values("__EVENTTARGET") = If(eventTarget = "", "", page.FullName(eventTarget))
         values("__EVENTARGUMENT") = eventArgument
-        If button IsNot Nothing Then values(button) = Site.ButtonValue(page, button)
+        If button IsNot Nothing Then values(page.FullName(button)) = Site.ButtonValue(page, page.FullName(button))
         Dim action = Regex.Match(page.Html, "<form[^>]*action=""([^""]*)""")
         Dim target = If(action.Success, New Uri(page.Url, WebUtility.HtmlDecode(action.Groups(1).Value)), page.Url)
         Return Read(client.PostAsync(target, New FormUrlEncodedContent(values)).Result)

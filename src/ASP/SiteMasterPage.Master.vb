@@ -482,7 +482,7 @@ Public Partial Class sitemasterpage_master
         Dim ctrl As New HyperLink()
         Me.hypinavtivparty = ctrl
         ctrl.ApplyStyleSheetSkin(Me.Page)
-        ctrl.NavigateUrl = "~/PartyAnalysis.aspx"
+        ctrl.NavigateUrl = "~/Inactiveparty.aspx"
         ctrl.Text = "In Active Party"
         ctrl.ForeColor = System.Drawing.Color.Black
         ctrl.ID = "hypinavtivparty"
@@ -866,7 +866,7 @@ Public Partial Class sitemasterpage_master
         Dim ctrl As New HyperLink()
         Me.hyppricelist = ctrl
         ctrl.ApplyStyleSheetSkin(Me.Page)
-        ctrl.NavigateUrl = "~/companysetup.aspx"
+        ctrl.NavigateUrl = "~/PriceList.aspx"
         ctrl.Text = "Price List"
         ctrl.ForeColor = System.Drawing.Color.Black
         ctrl.ID = "hyppricelist"

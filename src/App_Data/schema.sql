@@ -222,6 +222,11 @@ CREATE TABLE wa_outbox (
 );
 
 -- Issue 3 --------------------------------------------------------------------
+-- Settings of the whole site, by name (DataPath: the data folder path).
+CREATE TABLE site_settings (
+    name   text PRIMARY KEY,
+    value  text
+);
 
 
 -- Issue 4 --------------------------------------------------------------------
