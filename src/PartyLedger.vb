@@ -1,0 +1,60 @@
+''' <summary>
+''' A party's ledger between two dates as a plain HTML table (and as a PDF), the one sent with a
+''' WhatsApp message ("Send With Ledger"). Balances are debit-positive (Dr/Cr shown).
+''' </summary>
+Public Module PartyLedger
+
+    ''' <summary>
+    ''' The ledger: opening, each voucher (with its narration when detail, its item lines when products,
+    ''' its expense/tax lines when expenses), totals and closing; summary leaves the vouchers out.
+    ''' </summary>
+    Public Function Html(companyNo As Integer, partyId As Integer, fromDate As Date, toDate As Date,
+                         Optional detail As Boolean = False, Optional products As Boolean = False,
+                         Optional expenses As Boolean = False, Optional summary As Boolean = False) As String
+        Const Signed = "case when v.field98 in ('Sales', 'Payment', 'Debit Note') then v.field06 else -v.field06 end"
+        Dim party = Db.Table("select accountname, opening from accounts where field01 = @p0 and companyno = @p1", partyId, companyNo).Rows(0)
+        Dim balance = CDec(party("opening")) + CDec(Db.Scalar("select coalesce(sum(" & Signed & "), 0) from vouchers v where v.partyid = @p0 and v.field02 < @p1", partyId, fromDate))
+        Dim vouchers = Db.Table("select v.field01, v.field02, v.field98, v.field12, v.narration, " & Signed & " as amount from vouchers v " &
+                                "where v.partyid = @p0 and v.field02 between @p1 and @p2 order by v.field02, v.field01", partyId, fromDate, toDate)
+        Dim lines = Db.Table("select i.voucherid, coalesce(it.itemname, i.expensename) as name, i.itemid, i.qty, i.rate, i.amount from voucher_items i " &
+                             "join vouchers v on v.field01 = i.voucherid left join items it on it.field01 = i.itemid " &
+                             "where v.partyid = @p0 and v.field02 between @p1 and @p2 order by i.id", partyId, fromDate, toDate).Rows.Cast(Of DataRow)().ToLookup(Function(r) CInt(r("voucherid")))
+        Dim sb As New Text.StringBuilder()
+        sb.Append("<h3>Ledger: " & HttpUtility.HtmlEncode(party("accountname")) & " (" & fromDate.ToString("dd/MM/yyyy") & " to " & toDate.ToString("dd/MM/yyyy") & ")</h3>")
+        sb.Append("<table border=""1"" cellpadding=""2""><tr><th>Date</th><th>Type</th><th>Bill No</th>" & If(detail, "<th>Narration</th>", "") & "<th>Debit</th><th>Credit</th><th>Balance</th></tr>")
+        Dim blank = If(detail, "<td></td>", "")
+        sb.Append("<tr><td>" & fromDate.ToString("dd/MM/yyyy") & "</td><td>Opening</td><td></td>" & blank & "<td></td><td></td><td>" & DrCr(balance) & "</td></tr>")
+        Dim debit = 0D, credit = 0D
+        For Each v As DataRow In vouchers.Rows
+            Dim amount = CDec(v("amount"))
+            balance += amount
+            If amount > 0 Then debit += amount Else credit -= amount
+            If summary Then Continue For
+            sb.Append("<tr><td>" & CDate(v("field02")).ToString("dd/MM/yyyy") & "</td><td>" & HttpUtility.HtmlEncode(v("field98")) & "</td><td>" & HttpUtility.HtmlEncode(v("field12")) & "</td>" &
+                      If(detail, "<td>" & HttpUtility.HtmlEncode(v("narration")) & "</td>", "") &
+                      "<td>" & If(amount > 0, amount.ToString("0.00"), "") & "</td><td>" & If(amount < 0, (-amount).ToString("0.00"), "") & "</td><td>" & DrCr(balance) & "</td></tr>")
+            For Each line In lines(CInt(v("field01")))
+                Dim isItem = line("itemid") IsNot DBNull.Value
+                If (isItem AndAlso products) OrElse (Not isItem AndAlso expenses) Then
+                    sb.Append("<tr><td></td><td colspan=""" & If(detail, 3, 2) & """>" & HttpUtility.HtmlEncode(line("name")) &
+                              If(isItem, " " & CDec(line("qty")).ToString("0.###") & " x " & CDec(line("rate")).ToString("0.00"), "") &
+                              "</td><td colspan=""3"">" & CDec(line("amount")).ToString("0.00") & "</td></tr>")
+                End If
+            Next
+        Next
+        sb.Append("<tr><td></td><td>Total</td><td></td>" & blank & "<td>" & debit.ToString("0.00") & "</td><td>" & credit.ToString("0.00") & "</td><td></td></tr>")
+        sb.Append("<tr><td>" & toDate.ToString("dd/MM/yyyy") & "</td><td>Closing</td><td></td>" & blank & "<td></td><td></td><td>" & DrCr(balance) & "</td></tr></table>")
+        Return sb.ToString()
+    End Function
+
+    ''' <summary>The ledger as a PDF (A4, portrait or landscape).</summary>
+    Public Function Pdf(companyNo As Integer, partyId As Integer, fromDate As Date, toDate As Date, landscape As Boolean,
+                        Optional detail As Boolean = False, Optional products As Boolean = False,
+                        Optional expenses As Boolean = False, Optional summary As Boolean = False) As Byte()
+        Return Export.PdfBytes(Html(companyNo, partyId, fromDate, toDate, detail, products, expenses, summary), landscape)
+    End Function
+
+    Private Function DrCr(balance As Decimal) As String
+        Return Math.Abs(balance).ToString("0.00") & If(balance < 0, " Cr", " Dr")
+    End Function
+End Module
