@@ -170,9 +170,10 @@ Public MustInherit Class PartyReportPage
         Return If(CType(ViewState("filter" & list.ID), String()), New String() {})
     End Function
 
+    ''' <summary>Whether the party's value passes the list's filter: nothing or every item applied keeps every party.</summary>
     Private Function Keeps(list As CheckBoxList, value As Object) As Boolean
         Dim values = Applied(list)
-        Return values.Length = 0 OrElse values.Contains(Convert.ToString(value))
+        Return values.Length = 0 OrElse values.Length = list.Items.Count OrElse values.Contains(Convert.ToString(value))
     End Function
 
     ''' <summary>The page's parties with their pending bills as on txtDate, narrowed by the applied filters.</summary>

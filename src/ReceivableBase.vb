@@ -112,7 +112,7 @@ Public MustInherit Class ReceivableBase
         If ageWise Then
             heads.AddRange(Receivables.BucketCaptions(ranges))
         ElseIf fifo Then
-            heads.AddRange({"Amount", "Received"})
+            heads.AddRange({"Amount", If(Nature = "CREDITORS", "Paid", "Received")})
         Else
             If WithBill Then heads.Add("Bill Amount")
             If WithFreight Then heads.Add("Freight Amount")

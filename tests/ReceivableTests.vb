@@ -134,6 +134,7 @@ Public Class ReceivableTests
         Dim pdf = o.Browser.Post(o.Page, New Dictionary(Of String, String) From {{"drppageoriantation", "landscape"}}, "btnpdf")
         Assert.Equal("application/pdf", pdf.ContentType)
         Assert.StartsWith("%PDF", pdf.Html)
+        Assert.Contains("/Rotate 90", pdf.Html)
     End Sub
 
     <Fact>
