@@ -71,6 +71,9 @@ Public Class Browser
         If button IsNot Nothing Then values(page.FullName(button)) = Site.ButtonValue(page, page.FullName(button))
         Dim action = Regex.Match(page.Html, "<form[^>]*action=""([^""]*)""")
         Dim target = If(action.Success, New Uri(page.Url, WebUtility.HtmlDecode(action.Groups(1).Value)), page.Url)
+        ' A link with a PostBackUrl posts the form to that page (a cross-page post).
+        Dim crossPage = Regex.Match(page.Html, "WebForm_DoPostback\(&quot;" & Regex.Escape(values("__EVENTTARGET")) & "&quot;,&quot;[^&]*&quot;,&quot;([^&]+)&quot;", RegexOptions.IgnoreCase)
+        If eventTarget <> "" AndAlso crossPage.Success Then target = New Uri(page.Url, crossPage.Groups(1).Value)
         Return Read(client.PostAsync(target, New FormUrlEncodedContent(values)).Result)
     End Function
 
