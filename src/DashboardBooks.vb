@@ -9,7 +9,7 @@ Public Module DashboardBooks
 
     ''' <summary>
     ''' Each party of the nature with what it owes (receivable) or is owed (payable), as a positive
-    ''' amount: partyid, accountname, city, total, bill, freight. Opening plus the year's vouchers.
+    ''' amount: partyid, accountname, city, total, bill, freight. The balance on toDate: opening plus every voucher up to it.
     ''' </summary>
     Public Function Balances(companyNo As Integer, nature As String, fromDate As Date, toDate As Date) As DataTable
         Return Db.Table("select a.field01 as partyid, a.accountname, a.city," &
@@ -18,7 +18,7 @@ Public Module DashboardBooks
             " @p4 * (a.opfreight + coalesce(sum(v.s * v.freightamt), 0)) as freight" &
             " from accounts a join acgroups g on g.field01 = a.groupid" &
             " left join (select partyid, field06, billamt, freightamt, " & Sign & " as s from vouchers" &
-            "  where companyno = @p0 and field02 between @p2 and @p3) v on v.partyid = a.field01" &
+            "  where companyno = @p0 and field02 <= @p3) v on v.partyid = a.field01" &
             " where a.companyno = @p0 and g.nature = @p1 group by a.field01 order by a.accountname",
             companyNo, nature, fromDate, toDate, If(nature = "CREDITORS", -1, 1))
     End Function

@@ -5,6 +5,9 @@
 --  * Books are per company (companyno). A financial year is a date range of its company.
 --  * Amounts: a party's balance is debit-positive (what it owes the company).
 --    Opening balances are signed the same way (a supplier's opening is negative).
+--    accounts.opening is the balance when the party's books start; its balance on a date is the
+--    opening plus every voucher up to that date, earlier years included (a year's opening is the
+--    balance on the day before the year starts).
 --  * Voucher types (field98) and their effect on the party:
 --      'Sales', 'Payment', 'Debit Note'          debit the party  (+)
 --      'Receipt', 'Purchase', 'Credit Note'      credit the party (-)
