@@ -36,6 +36,6 @@ Public Class Previousyearamount
                 Next
             End Sub)
         BindParties()
-        ClientScript.RegisterStartupScript(Me.GetType(), "saved", "alert('Amounts saved.');", True)
+        Ui.Alert(Me, "Amounts saved.")
     End Sub
 End Class

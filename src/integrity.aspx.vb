@@ -68,7 +68,7 @@ Public Class integrity
         If Decimal.TryParse(CType(row.FindControl("TXTBILLAMT"), TextBox).Text, NumberStyles.Number, CultureInfo.InvariantCulture, bill) AndAlso
            Decimal.TryParse(CType(row.FindControl("TXTFAMOUNT"), TextBox).Text, NumberStyles.Number, CultureInfo.InvariantCulture, freight) AndAlso
            Db.Execute(sql, bill, freight, CInt(parts(0)), Session("CompanyNo")) = 1 Then Return True
-        ClientScript.RegisterStartupScript(Me.GetType(), "split", "alert('Bill + Freight must be equal to the total amount. Nothing is updated.');", True)
+        Ui.Alert(Me, "Bill + Freight must be equal to the total amount. Nothing is updated.")
         Return False
     End Function
 End Class

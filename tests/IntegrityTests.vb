@@ -4,7 +4,7 @@ Imports Xunit
 ''' <summary>Vou. Cheking, Previous Year Amount and Product Opening Rate (issue 11).</summary>
 Public Class IntegrityTests
     ''' <summary>The posted name of a box or button in a grid row (0 = first data row).</summary>
-    Private Shared Function RowField(page As Page, grid As String, row As Integer, id As String) As String
+    Friend Shared Function RowField(page As Page, grid As String, row As Integer, id As String) As String
         Return Regex.Matches(page.Html, "name=""([^""]*\$" & grid & "\$[^""]*\$" & id & ")""").Cast(Of Match)()(row).Groups(1).Value
     End Function
 
@@ -59,5 +59,42 @@ Public Class IntegrityTests
         Assert.Equal("1000.00|200.00", CStr(Sql("select billamt || '|' || freightamt from vouchers where field01 = @p0", voucher)))
         Assert.DoesNotContain("B-17", page.Html)
         Assert.Equal("0.00", page.Text("LBLTRANSACTIONDIFF"))
+    End Sub
+End Class
+
+Public Class PreviousYearAmountTests
+    <Fact>
+    Public Sub AmountsAreSavedToTheirPartiesAndShownAgain()
+        Dim companyNo = NewCompany()
+        Dim groupId = Sql("insert into acgroups (companyno, field02, nature) values (@p0, 'Debtors', 'DEBTORS') returning field01", companyNo)
+        Dim lone = Sql("insert into accounts (companyno, accountname, prevyearamt) values (@p0, 'Alpha Lone', 200) returning field01", companyNo)
+        Dim debtor = Sql("insert into accounts (companyno, accountname, groupid) values (@p0, 'Zeta Debtor', @p1) returning field01", companyNo, groupId)
+        Dim browser = OpenCompany(companyNo)
+        Dim page = browser.Get("Previousyearamount.aspx")
+        Assert.Matches("(?s)Zeta Debtor</td><td>Debtors</td>.*Alpha Lone</td><td>&nbsp;</td>.*value=""200.00""", page.Html)
+        page = browser.Post(page, New Dictionary(Of String, String) From {
+            {IntegrityTests.RowField(page, "grdmaster", 0, "TXTBILLAMT"), "1,500.50"}, {IntegrityTests.RowField(page, "grdmaster", 1, "TXTBILLAMT"), ""}},
+            "ctl00$ContentPlaceHolder1$btnsaveall")
+        Assert.Equal(1500.5D, CDec(Sql("select prevyearamt from accounts where field01 = @p0", debtor)))
+        Assert.Equal(DBNull.Value, Sql("select prevyearamt from accounts where field01 = @p0", lone))
+        Assert.Contains("value=""1500.50""", browser.Get("Previousyearamount.aspx").Html)
+    End Sub
+End Class
+
+Public Class OpeningRateTests
+    <Fact>
+    Public Sub TypedRatesAreSavedAndTheTotalShown()
+        Dim companyNo = NewCompany()
+        Dim cls = Sql("insert into classifications (companyno, field02) values (@p0, 'Loose') returning field01", companyNo)
+        Dim bolt = Sql("insert into items (companyno, itemname) values (@p0, 'Bolt') returning field01", companyNo)
+        Dim nut = Sql("insert into items (companyno, itemname) values (@p0, 'Nut') returning field01", companyNo)
+        Sql("insert into item_opening (productid, classificationid, qty, rate) values (@p0, @p2, 10, 0), (@p1, @p2, 4, 5)", bolt, nut, cls)
+        Dim browser = OpenCompany(companyNo)
+        Dim page = browser.Get("CLASSFICATIONWISEOPENING.aspx")
+        Assert.Equal("20.00", page.Text("lblTotal"))
+        page = browser.Post(page, New Dictionary(Of String, String) From {{IntegrityTests.RowField(page, "grdmaster", 0, "txtrate"), "12.5"}},
+                            "ctl00$ContentPlaceHolder1$btnSave")
+        Assert.Equal(12.5D, CDec(Sql("select rate from item_opening where productid = @p0", bolt)))
+        Assert.Equal("145.00", page.Text("lblTotal"))
     End Sub
 End Class
