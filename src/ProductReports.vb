@@ -5,7 +5,7 @@ Imports System.Text
 ''' What the product reports share (Stock, Non Moving Product, Product GP, Product Analysis): the product
 ''' group and category filters, each item's stock and the plain report table.
 ''' Stock comes in with 'Purchase' and 'Credit Note' (sales return) lines and goes out with 'Sales' and
-''' 'Debit Note' (purchase return) lines of the open year.
+''' 'Debit Note' (purchase return) lines up to the open year's end.
 ''' </summary>
 Public Module ProductReports
 
@@ -40,7 +40,7 @@ Public Module ProductReports
     End Function
 
     ''' <summary>
-    ''' Each item of the company with its group, category, opening, in, out, stock and last sale in the year;
+    ''' Each item of the company with its group, category, opening, in, out, stock and last sale up to the year's end;
     ''' values are companyNo, year from, year to and then those of the extra conditions on i.
     ''' </summary>
     Public Function StockRows(where As String, values As List(Of Object)) As DataTable
@@ -51,7 +51,7 @@ Public Module ProductReports
             "max(v.field02) filter (where v.field98 = 'Sales') as lastsale " &
             "from items i left join itemgroups g on g.field01 = i.groupid left join itemcategories c on c.field01 = i.categoryid " &
             "left join voucher_items vi on vi.itemid = i.field01 " &
-            "left join vouchers v on v.field01 = vi.voucherid and v.field02 between @p1 and @p2 " &
+            "left join vouchers v on v.field01 = vi.voucherid and v.field02 <= @p2 " &
             "where i.companyno = @p0" & where &
             " group by i.field01, i.itemname, g.field02, c.field02, i.openingqty order by g.field02, i.itemname", values.ToArray())
     End Function

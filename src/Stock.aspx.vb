@@ -1,4 +1,4 @@
-''' <summary>Stock (~/Stock.aspx): each item's stock on hand in the open year (opening + in - out), with its group.</summary>
+''' <summary>Stock (~/Stock.aspx): each item's stock on hand at the open year's end (opening + in - out), with its group.</summary>
 Public Class Stock
     Inherits System.Web.UI.Page
 

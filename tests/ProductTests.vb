@@ -133,8 +133,8 @@ Public Class ProductTests
         Voucher("Sales", 3, one, 0, 1, 500)
         Voucher("Receipt", 2, one, 0, 1, 200)
         Voucher("Credit Note", 1, two, 0, 1, 50)
-        Voucher("Sales", 400, two, 0, 1, 999)
+        Voucher("Sales", 400, two, 0, 1, 999) ' before the year: part of the opening
         Dim page = OpenCompany(companyNo).Get("AccountAnalysis.aspx")
-        Assert.Equal({"2", "100.00", "500.00", "250.00", "350.00"}, Row(page, debtors))
+        Assert.Equal({"2", "1099.00", "500.00", "250.00", "1349.00"}, Row(page, debtors))
     End Sub
 End Class
