@@ -39,7 +39,7 @@
 
 
         <!-- CREATE ROLL -->
-        <div id="divRoll" class="box" style="display: none;">
+        <div id="divRoll" runat="server" class="box" style="display: none;">
 
             <h3>Create Roll</h3>
 
@@ -66,7 +66,7 @@
 
         <!-- CREATE USER -->
 
-        <div id="divUser" class="box" style="display: none;">
+        <div id="divUser" runat="server" class="box" style="display: none;">
 
             <h3>Create User</h3>
 
@@ -80,7 +80,7 @@
         </div>
 
 
-        <div id="diveditUser" class="box1" style="display: none;">
+        <div id="diveditUser" runat="server" class="box1" style="display: none;">
 
             <h3>User List</h3>
 
@@ -109,7 +109,7 @@
 
         </div>
 
-        <div id="divRollrights" class="box" style="display: none;">
+        <div id="divRollrights" runat="server" class="box" style="display: none;">
 
             <h3>Edit Roll Rights</h3>
 
