@@ -11,10 +11,10 @@ Public Class SETFILEPATH
 
     Protected Sub btnsavepath_Click(sender As Object, e As EventArgs)
         If txtpath.Text.Trim() = "" Then
-            ShowAlert(Me, "Please enter the folder path.")
+            Ui.Alert(Me, "Please enter the folder path.")
         Else
             Db.Execute("insert into site_settings (name, value) values ('DataPath', @p0) on conflict (name) do update set value = excluded.value", txtpath.Text.Trim())
-            ShowAlert(Me, "Folder path saved.")
+            Ui.Alert(Me, "Folder path saved.")
         End If
     End Sub
 End Class

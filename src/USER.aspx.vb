@@ -93,30 +93,30 @@ Public Class USER
     Private Sub BTNSAVE_Click(sender As Object, e As EventArgs) Handles BTNSAVE.Click
         SetDisplay(divRoll, "block")
         If TXTROLL.Text.Trim() = "" Then
-            ShowAlert(Me, "Please enter the role name.")
+            Ui.Alert(Me, "Please enter the role name.")
         ElseIf Db.Scalar("select 1 from roles where rolename = @p0", TXTROLL.Text.Trim()) IsNot Nothing Then
-            ShowAlert(Me, "This role already exists.")
+            Ui.Alert(Me, "This role already exists.")
         Else
             SaveRights(TXTROLL.Text.Trim(), chkRights, True)
             TXTROLL.Text = ""
             chkRights.ClearSelection()
             BindRoles()
             LoadRights()
-            ShowAlert(Me, "Role saved.")
+            Ui.Alert(Me, "Role saved.")
         End If
     End Sub
 
     Private Sub Btnsaveuser_Click(sender As Object, e As EventArgs) Handles Btnsaveuser.Click
         SetDisplay(divUser, "block")
         If txtusername.Text.Trim() = "" OrElse TXTPASSWORD.Text = "" Then
-            ShowAlert(Me, "Please enter user name and password.")
+            Ui.Alert(Me, "Please enter user name and password.")
         ElseIf Db.Scalar("select 1 from users where username = @p0", txtusername.Text.Trim()) IsNot Nothing Then
-            ShowAlert(Me, "This user name already exists.")
+            Ui.Alert(Me, "This user name already exists.")
         Else
             Db.Execute("insert into users (username, password, roleid) values (@p0, @p1, @p2)", txtusername.Text.Trim(), TXTPASSWORD.Text, RoleOf(drproll))
             txtusername.Text = ""
             TXTPASSWORD.Text = ""
-            ShowAlert(Me, "User saved.")
+            Ui.Alert(Me, "User saved.")
         End If
     End Sub
 
@@ -132,14 +132,14 @@ Public Class USER
     Private Sub btnupdate_Click(sender As Object, e As EventArgs) Handles btnupdate.Click
         SetDisplay(diveditUser, "block")
         If hdloginid.Value = "" Then
-            ShowAlert(Me, "Please choose a user in the list.")
+            Ui.Alert(Me, "Please choose a user in the list.")
         ElseIf txtUserName1.Text.Trim() = "" OrElse txtPassword1.Text = "" Then
-            ShowAlert(Me, "Please enter user name and password.")
+            Ui.Alert(Me, "Please enter user name and password.")
         ElseIf Db.Scalar("select 1 from users where username = @p0 and loginid <> @p1", txtUserName1.Text.Trim(), CInt(hdloginid.Value)) IsNot Nothing Then
-            ShowAlert(Me, "This user name already exists.")
+            Ui.Alert(Me, "This user name already exists.")
         Else
             Db.Execute("update users set username = @p0, password = @p1, roleid = @p2 where loginid = @p3", txtUserName1.Text.Trim(), txtPassword1.Text, RoleOf(drproll1), CInt(hdloginid.Value))
-            ShowAlert(Me, "User updated.")
+            Ui.Alert(Me, "User updated.")
         End If
     End Sub
 
@@ -151,10 +151,10 @@ Public Class USER
     Private Sub BTNUPDATERIGHTS_Click(sender As Object, e As EventArgs) Handles BTNUPDATERIGHTS.Click
         SetDisplay(divRollrights, "block")
         If drproll2.SelectedValue = "" Then
-            ShowAlert(Me, "Please create a role first.")
+            Ui.Alert(Me, "Please create a role first.")
         Else
             SaveRights(drproll2.SelectedItem.Text, chkroll, False)
-            ShowAlert(Me, "Rights saved.")
+            Ui.Alert(Me, "Rights saved.")
         End If
     End Sub
 End Class

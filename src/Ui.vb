@@ -16,6 +16,8 @@ Public Module Ui
 
     ''' <summary>Shows a message box when the page loads in the browser.</summary>
     Public Sub Alert(page As Page, message As String)
-        ScriptManager.RegisterStartupScript(page, page.GetType(), "alert", "alert('" & HttpUtility.JavaScriptStringEncode(message) & "');", True)
+        Dim script = "alert('" & HttpUtility.JavaScriptStringEncode(message) & "');"
+        ' Under Mono, ScriptManager writes nothing on a page without one (the admin pages).
+        If ScriptManager.GetCurrent(page) Is Nothing Then page.ClientScript.RegisterStartupScript(page.GetType(), "alert", script, True) Else ScriptManager.RegisterStartupScript(page, page.GetType(), "alert", script, True)
     End Sub
 End Module

@@ -2,16 +2,14 @@ Imports Xunit
 
 ''' <summary>The admin master's pages: Set Path, Create User, Key.</summary>
 Public Class AdminTests
-    Private Const Box = "ctl00$ContentPlaceHolder1$"
-
     <Fact>
     Public Sub APathIsSavedAndShownAndAnEmptyOneIsRefused()
         Dim browser As New Browser()
         Dim path = Unique("D:\Data\")
-        browser.Post(browser.Get("SETFILEPATH.aspx"), New Dictionary(Of String, String) From {{Box & "txtpath", path}}, Box & "btnsavepath")
+        browser.Post(browser.Get("SETFILEPATH.aspx"), New Dictionary(Of String, String) From {{"txtpath", path}}, "btnsavepath")
         Dim page = browser.Get("SETFILEPATH.aspx")
-        Assert.Equal(path, page.Fields(Box & "txtpath"))
-        page = browser.Post(page, New Dictionary(Of String, String) From {{Box & "txtpath", " "}}, Box & "btnsavepath")
+        Assert.Equal(path, page.Fields(page.FullName("txtpath")))
+        page = browser.Post(page, New Dictionary(Of String, String) From {{"txtpath", " "}}, "btnsavepath")
         Assert.Contains("Please enter the folder path.", page.Html)
         Assert.Equal(path, CStr(Sql("select value from site_settings where name = 'DataPath'")))
     End Sub
@@ -20,19 +18,19 @@ Public Class AdminTests
     Public Sub CreateUserAsksForNameAndPasswordFirstAndTheKeyIsRefused()
         Dim browser As New Browser()
         Dim name = Unique("user")
-        Dim page = browser.Post(browser.Get("CREATEUSER.aspx"), New Dictionary(Of String, String) From {{Box & "txtuserName", name}, {Box & "txtkey", "ABCD-1234"}}, Box & "btnSave")
-        Assert.Equal("Please enter user name and password.", page.Text("ctl00_ContentPlaceHolder1_lblMessage"))
-        page = browser.Post(page, New Dictionary(Of String, String) From {{Box & "txtpassword", "secret"}}, Box & "btnSave")
-        Assert.Equal("The licence key was refused by the licence server.", page.Text("ctl00_ContentPlaceHolder1_lblMessage"))
+        Dim page = browser.Post(browser.Get("CREATEUSER.aspx"), New Dictionary(Of String, String) From {{"txtuserName", name}, {"txtkey", "ABCD-1234"}}, "btnSave")
+        Assert.Equal("Please enter user name and password.", page.Text("lblMessage"))
+        page = browser.Post(page, New Dictionary(Of String, String) From {{"txtpassword", "secret"}}, "btnSave")
+        Assert.Equal("The licence key was refused by the licence server.", page.Text("lblMessage"))
         Assert.Equal(0L, Sql("select count(*) from users where username = @p0", name))
     End Sub
 
     <Fact>
     Public Sub UpdateKeyAsksForAKeyFirstAndTheKeyIsRefused()
         Dim browser As New Browser()
-        Dim page = browser.Post(browser.Get("SUBKEY.aspx"), button:=Box & "btnupdate")
-        Assert.Equal("Please enter the new key.", page.Text("ctl00_ContentPlaceHolder1_lblMessage"))
-        page = browser.Post(page, New Dictionary(Of String, String) From {{Box & "txtsubkey", "ABCD-1234"}}, Box & "btnupdate")
-        Assert.Equal("The licence key was refused by the licence server.", page.Text("ctl00_ContentPlaceHolder1_lblMessage"))
+        Dim page = browser.Post(browser.Get("SUBKEY.aspx"), button:="btnupdate")
+        Assert.Equal("Please enter the new key.", page.Text("lblMessage"))
+        page = browser.Post(page, New Dictionary(Of String, String) From {{"txtsubkey", "ABCD-1234"}}, "btnupdate")
+        Assert.Equal("The licence key was refused by the licence server.", page.Text("lblMessage"))
     End Sub
 End Class
