@@ -13,9 +13,13 @@ Public Class USER
     Protected WithEvents divRollrights As HtmlGenericControl
 
     Private Sub Page_Load(sender As Object, e As EventArgs) Handles Me.Load
-        ' The script that showed and closed the boxes is lost: these buttons post back and the server shows the box.
+        ' The script that showed and closed the boxes is lost: these buttons post back and the server shows the
+        ' box the request is about (a box keeps its style in view state, so each request starts with all hidden).
         For Each button In {BTNCREATROLL, BTNCREATuser, btnchangeroll, btneditroll, btnClose}
             button.OnClientClick = ""
+        Next
+        For Each box In {divRoll, divUser, diveditUser, divRollrights}
+            SetDisplay(box, "none")
         Next
         If Not IsPostBack Then BindRoles()
         If Request.Form("__EVENTTARGET") = ltuser.UniqueID Then EditUser(Request.Form("__EVENTARGUMENT"))

@@ -51,6 +51,7 @@ Public Class UserTests
         Dim page = admin.Post(admin.Get("USER.aspx"), eventTarget:="ltuser", eventArgument:=loginId.ToString())
         Assert.Equal(name, page.Fields(page.FullName("txtUserName1")))
         Assert.Equal("old", page.Fields(page.FullName("txtPassword1")))
+        Assert.Matches("id=""\w*diveditUser""[^>]*display:block", page.Html)
         page = admin.Post(page, Form("txtUserName1", name & "x", "txtPassword1", "new", "drproll1", roleId.ToString()), "btnupdate")
         Assert.Contains("User updated.", page.Html)
         Assert.Equal(roleId, CInt(Sql("select roleid from users where loginid = @p0 and username = @p1 and password = 'new'", loginId, name & "x")))
