@@ -1,6 +1,7 @@
 Imports Xunit
 
 ''' <summary>The admin master's pages: Set Path, Create User, Key.</summary>
+<Collection("DataPath")>
 Public Class AdminTests
     <Fact>
     Public Sub APathIsSavedAndShownAndAnEmptyOneIsRefused()

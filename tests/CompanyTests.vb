@@ -1,5 +1,6 @@
 Imports Xunit
 
+<Collection("DataPath")>
 Public Class CompanyTests
     <Fact>
     Public Sub OpeningACompanyShowsItAndItsYearInTheMaster()
