@@ -63,7 +63,7 @@ Public MustInherit Class InsightsReport
     End Sub
 
     Protected Sub btnExcel_Click(sender As Object, e As EventArgs)
-        Export.Excel(Response, BuildReport(), ReportName)
+        Export.Excel(Response, Text.RegularExpressions.Regex.Replace(BuildReport(), "<input[^>]*>", ""), ReportName) ' without the rows' checkboxes
     End Sub
 
     Protected ReadOnly Property CompanyNo As Integer

@@ -38,6 +38,9 @@ Public Class PartyFilter
         list.DataValueField = "v"
         list.DataSource = rows
         list.DataBind()
+        For Each item As ListItem In list.Items
+            item.Text = HttpUtility.HtmlEncode(item.Text) ' a CheckBoxList writes its labels as they are
+        Next
     End Sub
 
     Protected Sub Filter_Changed(sender As Object, e As EventArgs)
