@@ -69,6 +69,19 @@ Public Class companysetup
         lblsalesbillcolumnsnone.Visible = columns.Rows.Count = 0
     End Sub
 
+    ''' <summary>Mono renders the Number and Color text modes with neither type nor value: write both.</summary>
+    Protected Sub Page_PreRender(sender As Object, e As EventArgs)
+        Dim boxes As New List(Of TextBox) From {txtsessiontimeout, txtBillBalanceColor, txtFreightBalanceColor, txtNetBalanceColor, txtBillBalanceFontColor, txtFreightBalanceFontColor, txtNetBalanceFontColor}
+        For Each item As RepeaterItem In rptsalesbillcolumns.Items
+            boxes.Add(DirectCast(item.FindControl("txtseq"), TextBox))
+            boxes.Add(DirectCast(item.FindControl("txtwidth"), TextBox))
+        Next
+        For Each box In boxes
+            box.Attributes("type") = box.TextMode.ToString().ToLowerInvariant()
+            box.Attributes("value") = box.Text
+        Next
+    End Sub
+
     ''' <summary>A column the Sales Bill always shows: its box can't be unticked.</summary>
     Protected Function IsFixedSalesBillColumn(col As Object) As Boolean
         Return CBool(If(Db.Scalar("select isfixed from salesbill_columns where companyno = @p0 and col = @p1", CompanyNo, Convert.ToString(col)), False))
@@ -77,7 +90,7 @@ Public Class companysetup
     Protected Sub BTNSAVE_Click(sender As Object, e As EventArgs)
         Dim timeout As Integer
         If Not Integer.TryParse(txtsessiontimeout.Text, timeout) OrElse timeout < 1 OrElse timeout > 1440 Then
-            Alert("Session timeout must be between 1 and 1440 minutes.")
+            Ui.Alert(Me, "Session timeout must be between 1 and 1440 minutes.")
             Return
         End If
         Dim columns As New List(Of Object())
@@ -86,7 +99,7 @@ Public Class companysetup
             Dim seq, width As Integer
             If Not Integer.TryParse(DirectCast(item.FindControl("txtseq"), TextBox).Text, seq) OrElse seq < 1 OrElse seq > 999 OrElse
                Not Integer.TryParse(DirectCast(item.FindControl("txtwidth"), TextBox).Text, width) OrElse width < 20 OrElse width > 1000 Then
-                Alert("Sales bill column " & col & ": sequence must be 1 to 999 and width 20 to 1000.")
+                Ui.Alert(Me, "Sales bill column " & col & ": sequence must be 1 to 999 and width 20 to 1000.")
                 Return
             End If
             columns.Add({seq, width, DirectCast(item.FindControl("chkshow"), CheckBox).Checked, CompanyNo, col})
@@ -105,10 +118,6 @@ Public Class companysetup
                     execute("update salesbill_columns set seq = @p0, width = @p1, show = (@p2 or isfixed) where companyno = @p3 and col = @p4", column)
                 Next
             End Sub)
-        Alert("Settings saved.")
-    End Sub
-
-    Private Sub Alert(message As String)
-        ClientScript.RegisterStartupScript(Me.GetType(), "alert", "alert('" & HttpUtility.JavaScriptStringEncode(message) & "');", True)
+        Ui.Alert(Me, "Settings saved.")
     End Sub
 End Class

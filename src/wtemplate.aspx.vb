@@ -39,14 +39,14 @@ Public Class wtemplate
 
     Protected Sub btnsavetemplate_Click(sender As Object, e As EventArgs)
         If drpselectpage.SelectedValue = "S" Then
-            Alert("Please select a page.")
+            Ui.Alert(Me, "Please select a page.")
         ElseIf txtformatename.Text.Trim() = "" OrElse txtmessage.Text.Trim() = "" Then
-            Alert("Please enter template name and message.")
+            Ui.Alert(Me, "Please enter template name and message.")
         Else
             Db.Execute("insert into wtemplates (companyno, pagecode, name, message) values (@p0, @p1, @p2, @p3)", CompanyNo, drpselectpage.SelectedValue, txtformatename.Text.Trim(), txtmessage.Text.Trim())
             txtformatename.Text = ""
             txtmessage.Text = ""
-            Alert("Template saved.")
+            Ui.Alert(Me, "Template saved.")
         End If
     End Sub
 
@@ -67,10 +67,10 @@ Public Class wtemplate
 
     Protected Sub btnupdate_Click(sender As Object, e As EventArgs)
         If txtTemplateName1.Text.Trim() = "" OrElse txtMessage1.Text.Trim() = "" Then
-            Alert("Please enter template name and message.")
+            Ui.Alert(Me, "Please enter template name and message.")
         Else
-            Db.Execute("update wtemplates set name = @p0, message = @p1 where id = @p2 and companyno = @p3", txtTemplateName1.Text.Trim(), txtMessage1.Text.Trim(), CInt(hdtempid.Value), CompanyNo)
-            Alert("Template updated.")
+            Db.Execute("update wtemplates set name = @p0, message = @p1 where id = @p2 and companyno = @p3", txtTemplateName1.Text.Trim(), txtMessage1.Text.Trim(), CInt(Val(hdtempid.Value)), CompanyNo)
+            Ui.Alert(Me, "Template updated.")
         End If
         ShowList()
     End Sub
@@ -91,23 +91,34 @@ Public Class wtemplate
         Return String.Join(" ", WhatsApp.Variables(pageCode).Select(Function(v) "<span class=""variable"">{" & v & "}</span>"))
     End Function
 
-    ''' <summary>Lists the company's templates with Edit and Delete links and shows the list box.</summary>
+    ''' <summary>Shows the list box (with the edit form); the list itself is built when the page renders.</summary>
     Private Sub ShowList()
-        Dim html As New Text.StringBuilder("<table class=""template-table""><tr><th>Page</th><th>Template Name</th><th>Message</th><th></th><th></th></tr>")
-        For Each row As DataRow In Db.Table("select id, pagecode, name, message from wtemplates where companyno = @p0 order by pagecode, name", CompanyNo).Rows
-            Dim page = drpselectpage.Items.FindByValue(CStr(row("pagecode")))
-            html.Append("<tr><td>" & HttpUtility.HtmlEncode(If(page Is Nothing, CStr(row("pagecode")), page.Text)) & "</td><td>" & HttpUtility.HtmlEncode(row("name")) &
-                        "</td><td>" & HttpUtility.HtmlEncode(row("message")) & "</td><td><a href=""javascript:" & ClientScript.GetPostBackEventReference(btnloadvar, row("id").ToString()) &
-                        """>Edit</a></td><td><a href=""javascript:" & ClientScript.GetPostBackEventReference(btnDeleteTemplate, row("id").ToString()) & """>Delete</a></td></tr>")
-        Next
-        ltuser.Text = html.Append("</table>").ToString()
+        listShown = True
         ' The list box is static markup hidden by its style; the lost viewtemp() script showed it.
         For Each literal In ltuser.Parent.Controls.OfType(Of LiteralControl)()
             literal.Text = literal.Text.Replace("id=""divviewtemp"" class=""box1"" style=""display: none;""", "id=""divviewtemp"" class=""box1""")
         Next
     End Sub
 
-    Private Sub Alert(message As String)
-        ClientScript.RegisterStartupScript(Me.GetType(), "alert", "alert('" & HttpUtility.JavaScriptStringEncode(message) & "');", True)
+    Private listShown As Boolean
+
+    ''' <summary>Lists the company's templates with Edit and Delete links, registering each link's id for event validation.</summary>
+    Protected Overrides Sub Render(writer As HtmlTextWriter)
+        If listShown Then
+            Dim html As New Text.StringBuilder("<table class=""template-table""><tr><th>Page</th><th>Template Name</th><th>Message</th><th></th><th></th></tr>")
+            For Each row As DataRow In Db.Table("select id, pagecode, name, message from wtemplates where companyno = @p0 order by pagecode, name", CompanyNo).Rows
+                Dim page = drpselectpage.Items.FindByValue(CStr(row("pagecode")))
+                html.Append("<tr><td>" & HttpUtility.HtmlEncode(If(page Is Nothing, CStr(row("pagecode")), page.Text)) & "</td><td>" & HttpUtility.HtmlEncode(row("name")) &
+                            "</td><td>" & HttpUtility.HtmlEncode(row("message")) & "</td><td>" & PostBackLink(btnloadvar, "Edit", row("id").ToString()) &
+                            "</td><td>" & PostBackLink(btnDeleteTemplate, "Delete", row("id").ToString()) & "</td></tr>")
+            Next
+            ltuser.Text = html.Append("</table>").ToString()
+        End If
+        MyBase.Render(writer)
     End Sub
+
+    Private Function PostBackLink(button As Button, text As String, id As String) As String
+        ClientScript.RegisterForEventValidation(button.UniqueID, id)
+        Return "<a href=""javascript:" & ClientScript.GetPostBackEventReference(button, id) & """>" & text & "</a>"
+    End Function
 End Class
