@@ -81,6 +81,27 @@ Public Class SetupTests
         Assert.Equal("WhatsApp is linked for COMPANY-" & companyNo & ".", browser.Get("LinkWhatsApp.aspx").Text("lblwalogin"))
     End Sub
 
+    <Fact>
+    Public Sub AMessageFromATemplateIsPreviewedAndSentInOfficialModeToTheCloudApi()
+        Dim companyNo = NewCompany()
+        Sql("update years set field02 = @p1 where companyno = @p0", companyNo, Today.AddDays(-400))
+        Dim groupId = Sql("insert into acgroups (companyno, field02, nature) values (@p0, 'Debtors', 'DEBTORS') returning field01", companyNo)
+        Dim partyId = Sql("insert into accounts (companyno, accountname, groupid, mobile1) values (@p0, 'Mehta', @p1, '9800000002') returning field01", companyNo, groupId)
+        Sql("insert into vouchers (companyno, field98, field02, partyid, field06, billamt) values (@p0, 'Sales', @p1, @p2, 150, 150)", companyNo, Today.AddDays(-10), partyId)
+        Dim browser = OpenCompany(companyNo)
+        Dim page = browser.Post(browser.Get("wtemplate.aspx"), New Dictionary(Of String, String) From {{"drpselectpage", "RA"}}, eventTarget:="drpselectpage")
+        browser.Post(page, New Dictionary(Of String, String) From {{"txtformatename", "Due"}, {"txtmessage", "Dear {PartyName}, " & companyNo & " owes {Amount}."}}, "btnsavetemplate")
+        page = browser.Get("companysetup.aspx")
+        browser.Post(page, New Dictionary(Of String, String) From {{"drpwhatsappmode", "OFFICIAL"}, {"txtwaphoneid", "5501"}, {"txtwatoken", "secret-token"}}, "BTNSAVE")
+        page = browser.Get("Dashboard.aspx")
+        Dim expected = "Dear Mehta, " & companyNo & " owes 150.00."
+        Assert.Contains(expected, browser.Post(page, New Dictionary(Of String, String) From {{"agerow", "R0"}}, "btnPreview").Plain)
+        Assert.Contains("1 message(s) sent.", browser.Post(page, New Dictionary(Of String, String) From {{"agerow", "R0"}}, "btnwhatsapp").Plain)
+        Using client As New HttpClient()
+            Assert.Contains("{""via"":""cloud"",""from"":""5501"",""to"":""9800000002"",""message"":""" & expected & """", client.GetStringAsync(WhatsAppApiUrl & "messages").Result)
+        End Using
+    End Sub
+
     ''' <summary>Where the WhatsApp API stand-in listens (setting WhatsAppApiUrl).</summary>
     Private Shared ReadOnly Property WhatsAppApiUrl As String
         Get
