@@ -33,23 +33,6 @@ Public MustInherit Class InsightsReport
         If Not IsPostBack Then Prepare()
     End Sub
 
-    Protected Overrides Sub OnPreRender(e As EventArgs)
-        MyBase.OnPreRender(e)
-        TypeDateBoxes(Me)
-    End Sub
-
-    ''' <summary>Mono renders TextMode Date and Month boxes with neither their type nor their value: they get both.</summary>
-    Private Shared Sub TypeDateBoxes(parent As Control)
-        For Each child As Control In parent.Controls
-            Dim box = TryCast(child, TextBox)
-            If box IsNot Nothing AndAlso (box.TextMode = TextBoxMode.Date OrElse box.TextMode = TextBoxMode.Month) Then
-                box.Attributes("type") = box.TextMode.ToString().ToLowerInvariant()
-                box.Attributes("value") = box.Text
-            End If
-            TypeDateBoxes(child)
-        Next
-    End Sub
-
     Protected Overridable Sub ShowReport()
         ltReport.Text = BuildReport()
     End Sub

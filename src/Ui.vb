@@ -23,4 +23,19 @@ Public Module Ui
             ScriptManager.RegisterStartupScript(page, page.GetType(), "alert", script, True)
         End If
     End Sub
+
+    ''' <summary>
+    ''' Under Mono, a text box in an HTML5 mode (Date, Month, Number, Color ...) renders with neither its type
+    ''' nor its value: this writes both, for every such box under the control.
+    ''' </summary>
+    Public Sub TypeTextBoxes(parent As Control)
+        For Each child As Control In parent.Controls
+            Dim box = TryCast(child, TextBox)
+            If box IsNot Nothing AndAlso box.TextMode <> TextBoxMode.SingleLine AndAlso box.TextMode <> TextBoxMode.MultiLine AndAlso box.TextMode <> TextBoxMode.Password Then
+                box.Attributes("type") = box.TextMode.ToString().ToLowerInvariant()
+                box.Attributes("value") = box.Text
+            End If
+            TypeTextBoxes(child)
+        Next
+    End Sub
 End Module

@@ -69,19 +69,6 @@ Public Class companysetup
         lblsalesbillcolumnsnone.Visible = columns.Rows.Count = 0
     End Sub
 
-    ''' <summary>Mono renders the Number and Color text modes with neither type nor value: write both.</summary>
-    Protected Sub Page_PreRender(sender As Object, e As EventArgs)
-        Dim boxes As New List(Of TextBox) From {txtsessiontimeout, txtBillBalanceColor, txtFreightBalanceColor, txtNetBalanceColor, txtBillBalanceFontColor, txtFreightBalanceFontColor, txtNetBalanceFontColor}
-        For Each item As RepeaterItem In rptsalesbillcolumns.Items
-            boxes.Add(DirectCast(item.FindControl("txtseq"), TextBox))
-            boxes.Add(DirectCast(item.FindControl("txtwidth"), TextBox))
-        Next
-        For Each box In boxes
-            box.Attributes("type") = box.TextMode.ToString().ToLowerInvariant()
-            box.Attributes("value") = box.Text
-        Next
-    End Sub
-
     ''' <summary>A column the Sales Bill always shows: its box can't be unticked.</summary>
     Protected Function IsFixedSalesBillColumn(col As Object) As Boolean
         Return CBool(If(Db.Scalar("select isfixed from salesbill_columns where companyno = @p0 and col = @p1", CompanyNo, Convert.ToString(col)), False))
