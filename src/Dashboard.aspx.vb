@@ -166,7 +166,7 @@ Public Class Dashboard
             Dim mobiles = WhatsApp.Mobiles(party.Key, drpmobile.SelectedValue)
             If mobiles.Count = 0 Then failures.Add("No mobile number for " & party.Value("PartyName") & ".")
             Dim pdf As Byte() = Nothing
-            If chkledger.Checked AndAlso mobiles.Count > 0 Then pdf = LedgerPdf.PartyLedgerPdf(companyNo, party.Key, yearFrom, yearTo, drppageoriantation IsNot Nothing AndAlso drppageoriantation.SelectedValue = "landscape")
+            If chkledger.Checked AndAlso mobiles.Count > 0 Then pdf = PartyLedger.Pdf(companyNo, party.Key, yearFrom, yearTo, drppageoriantation IsNot Nothing AndAlso drppageoriantation.SelectedValue = "landscape")
             Dim message = WhatsApp.Preview(CInt(drpselectformate.SelectedValue), party.Value)
             For Each mobile In mobiles
                 Dim why = WhatsApp.Send(companyNo, mobile, message, If(pdf Is Nothing, Nothing, party.Value("PartyName") & " Ledger.pdf"), pdf)
