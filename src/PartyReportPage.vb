@@ -151,7 +151,7 @@ Public MustInherit Class PartyReportPage
         Fill(chkgroup, Db.Table("select distinct g.field02, g.field01" & Parties & " order by 1, 2", CompanyNo, Nature))
     End Sub
 
-    Private Sub Fill(list As CheckBoxList, rows As DataTable)
+    Friend Shared Sub Fill(list As CheckBoxList, rows As DataTable)
         Dim ticked = list.Items.Cast(Of ListItem)().Where(Function(i) i.Selected).Select(Function(i) i.Value).ToList()
         list.Items.Clear()
         For Each row As DataRow In rows.Rows
