@@ -77,7 +77,9 @@ Public Class Inactiveparty
     Protected Overrides Sub OnPreRender(e As EventArgs)
         MyBase.OnPreRender(e)
         ltinactiveparty.Text = ReportHtml(False)
-        btnPreview.Enabled = shownRows > 0
+        For Each button In {btnsendwhatsapp, btnPreview}
+            button.Enabled = shownRows > 0
+        Next
     End Sub
 
     ''' <summary>The days typed; Nothing when they are not a whole number.</summary>
