@@ -36,10 +36,6 @@ Public Class PartyBuyingPattern
         ltReport.Text = Report()
     End Sub
 
-    Protected Sub Page_PreRender(sender As Object, e As EventArgs)
-        DateBoxes.Render(txtAsOn)
-    End Sub
-
     Protected Sub btnShow_Click(sender As Object, e As EventArgs)
         ltReport.Text = Report()
     End Sub

@@ -38,10 +38,6 @@ Public Class RefPartyPerformance
         ltReport.Text = Report()
     End Sub
 
-    Protected Sub Page_PreRender(sender As Object, e As EventArgs)
-        DateBoxes.Render(txtFromDate, txtToDate)
-    End Sub
-
     Protected Sub btnShow_Click(sender As Object, e As EventArgs)
         ltReport.Text = Report()
     End Sub

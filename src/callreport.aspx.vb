@@ -47,10 +47,6 @@ Public Class callreport
         End If
     End Sub
 
-    Protected Sub Page_PreRender(sender As Object, e As EventArgs)
-        DateBoxes.Render(txtFromDate, txtToDate)
-    End Sub
-
     Protected Sub btnShow_Click(sender As Object, e As EventArgs)
         Show()
     End Sub
