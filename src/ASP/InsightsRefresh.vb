@@ -4,128 +4,80 @@
 ''' (StockAgeing's markup: a hidden one wired to Filter_Changed).
 ''' </summary>
 Namespace Global.ASP
+    Friend Module InsightsRefresh
+        ''' <summary>The button, with its text and CSS class (none: hidden), its click going to the handler.</summary>
+        Friend Function RefreshButton(page As Page, text As String, cssClass As String, click As EventHandler) As Button
+            Dim ctrl As New Button()
+            ctrl.TemplateControl = page
+            ctrl.ApplyStyleSheetSkin(page)
+            ctrl.ID = "btnRefresh"
+            ctrl.Text = text
+            If cssClass Is Nothing Then ctrl.Style("display") = "none" Else ctrl.CssClass = cssClass
+            AddHandler ctrl.Click, click
+            Return ctrl
+        End Function
+    End Module
+
     Partial Public Class paymentbehaviour_aspx
         Private Function __BuildControlbtnRefresh() As Button
-            Dim ctrl As New Button()
-            btnRefresh = ctrl
-            ctrl.TemplateControl = Me
-            ctrl.ApplyStyleSheetSkin(Me)
-            ctrl.ID = "btnRefresh"
-            ctrl.Text = "Refresh"
-            ctrl.CssClass = "rp-btn secondary"
-            AddHandler ctrl.Click, AddressOf btnShow_Click
-            Return ctrl
+            btnRefresh = RefreshButton(Me, "Refresh", "rp-btn secondary", AddressOf btnShow_Click)
+            Return btnRefresh
         End Function
     End Class
 
     Partial Public Class salesmanefficiency_aspx
         Private Function __BuildControlbtnRefresh() As Button
-            Dim ctrl As New Button()
-            btnRefresh = ctrl
-            ctrl.TemplateControl = Me
-            ctrl.ApplyStyleSheetSkin(Me)
-            ctrl.ID = "btnRefresh"
-            ctrl.Text = "Refresh"
-            ctrl.CssClass = "rp-btn secondary"
-            AddHandler ctrl.Click, AddressOf btnShow_Click
-            Return ctrl
+            btnRefresh = RefreshButton(Me, "Refresh", "rp-btn secondary", AddressOf btnShow_Click)
+            Return btnRefresh
         End Function
     End Class
 
     Partial Public Class creditrisk_aspx
         Private Function __BuildControlbtnRefresh() As Button
-            Dim ctrl As New Button()
-            btnRefresh = ctrl
-            ctrl.TemplateControl = Me
-            ctrl.ApplyStyleSheetSkin(Me)
-            ctrl.ID = "btnRefresh"
-            ctrl.Text = "Refresh Data"
-            ctrl.CssClass = "rp-btn orange"
-            AddHandler ctrl.Click, AddressOf btnShow_Click
-            Return ctrl
+            btnRefresh = RefreshButton(Me, "Refresh Data", "rp-btn orange", AddressOf btnShow_Click)
+            Return btnRefresh
         End Function
     End Class
 
     Partial Public Class partygrowth_aspx
         Private Function __BuildControlbtnRefresh() As Button
-            Dim ctrl As New Button()
-            btnRefresh = ctrl
-            ctrl.TemplateControl = Me
-            ctrl.ApplyStyleSheetSkin(Me)
-            ctrl.ID = "btnRefresh"
-            ctrl.Text = "Refresh"
-            ctrl.CssClass = "rp-btn secondary"
-            AddHandler ctrl.Click, AddressOf btnShow_Click
-            Return ctrl
+            btnRefresh = RefreshButton(Me, "Refresh", "rp-btn secondary", AddressOf btnShow_Click)
+            Return btnRefresh
         End Function
     End Class
 
     Partial Public Class crosssell_aspx
         Private Function __BuildControlbtnRefresh() As Button
-            Dim ctrl As New Button()
-            btnRefresh = ctrl
-            ctrl.TemplateControl = Me
-            ctrl.ApplyStyleSheetSkin(Me)
-            ctrl.ID = "btnRefresh"
-            ctrl.Text = "Refresh"
-            ctrl.CssClass = "rp-btn secondary"
-            AddHandler ctrl.Click, AddressOf btnShow_Click
-            Return ctrl
+            btnRefresh = RefreshButton(Me, "Refresh", "rp-btn secondary", AddressOf btnShow_Click)
+            Return btnRefresh
         End Function
     End Class
+
     Partial Public Class abcanalysis_aspx
         Private Function __BuildControlbtnRefresh() As Button
-            Dim ctrl As New Button()
-            btnRefresh = ctrl
-            ctrl.TemplateControl = Me
-            ctrl.ApplyStyleSheetSkin(Me)
-            ctrl.ID = "btnRefresh"
-            ctrl.Text = "Refresh"
-            ctrl.CssClass = "rp-btn secondary"
-            AddHandler ctrl.Click, AddressOf btnShow_Click
-            Return ctrl
+            btnRefresh = RefreshButton(Me, "Refresh", "rp-btn secondary", AddressOf btnShow_Click)
+            Return btnRefresh
         End Function
     End Class
 
     Partial Public Class stockageing_aspx
         Private Function __BuildControlbtnRefresh() As Button
-            Dim ctrl As New Button()
-            btnRefresh = ctrl
-            ctrl.TemplateControl = Me
-            ctrl.ApplyStyleSheetSkin(Me)
-            ctrl.ID = "btnRefresh"
-            ctrl.Text = ""
-            ctrl.Style("display") = "none"
-            AddHandler ctrl.Click, AddressOf Filter_Changed
-            Return ctrl
+            btnRefresh = RefreshButton(Me, "", Nothing, AddressOf Filter_Changed)
+            Return btnRefresh
         End Function
     End Class
 
     Partial Public Class callconversion_aspx
         Private Function __BuildControlbtnRefresh() As Button
-            Dim ctrl As New Button()
-            btnRefresh = ctrl
-            ctrl.TemplateControl = Me
-            ctrl.ApplyStyleSheetSkin(Me)
-            ctrl.ID = "btnRefresh"
-            ctrl.Text = "Refresh"
-            ctrl.CssClass = "rp-btn secondary"
-            AddHandler ctrl.Click, AddressOf btnShow_Click
-            Return ctrl
+            btnRefresh = RefreshButton(Me, "Refresh", "rp-btn secondary", AddressOf btnShow_Click)
+            Return btnRefresh
         End Function
     End Class
 
     Partial Public Class followuptoday_aspx
         Private Function __BuildControlbtnRefresh() As Button
-            Dim ctrl As New Button()
-            btnRefresh = ctrl
-            ctrl.TemplateControl = Me
-            ctrl.ApplyStyleSheetSkin(Me)
-            ctrl.ID = "btnRefresh"
-            ctrl.Text = "Refresh"
-            ctrl.CssClass = "rp-btn green"
-            AddHandler ctrl.Click, AddressOf btnShow_Click
-            Return ctrl
+            btnRefresh = RefreshButton(Me, "Refresh", "rp-btn green", AddressOf btnShow_Click)
+            Return btnRefresh
         End Function
     End Class
 End Namespace
