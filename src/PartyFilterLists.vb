@@ -1,7 +1,7 @@
 ''' <summary>
-''' The party filter lists the Buying Pattern and Performance pages share (group, city, area, state,
-''' reference party, salesman): filled from the company's parties and read into a condition on
-''' their parties (alias a). No box ticked in a list means no narrowing by it.
+''' The party filter lists the Buying Pattern and Performance pages and the Insights party filter share
+''' (group, city, area, state, reference party, salesman): filled from the company's parties and read into
+''' a condition on their parties. No box ticked in a list means no narrowing by it.
 ''' </summary>
 Public Class PartyFilterLists
     Private Shared ReadOnly Columns As String() = {"a.groupid::text", "trim(a.city)", "trim(a.area)", "trim(a.state)", "trim(a.refparty)", "trim(a.salesman)"}
@@ -21,18 +21,21 @@ Public Class PartyFilterLists
             list.DataValueField = "value"
             list.DataTextField = "name"
             list.DataBind()
+            For Each item As ListItem In list.Items
+                item.Text = HttpUtility.HtmlEncode(item.Text) ' a CheckBoxList writes its labels as they are
+            Next
         Next
         refPartyPanel.Visible = lists(4).Items.Count > 0
         salesmanPanel.Visible = lists(5).Items.Count > 0
     End Sub
 
-    ''' <summary>" and ..." for each list with ticked boxes; its values are added to values.</summary>
-    Public Function Condition(values As List(Of Object)) As String
+    ''' <summary>" and ..." on the accounts row so aliased, for each list with ticked boxes; its values are added to values.</summary>
+    Public Function Condition(values As List(Of Object), Optional accountAlias As String = "a") As String
         Dim sql = ""
         For i = 0 To lists.Length - 1
             Dim chosen = lists(i).Items.Cast(Of ListItem)().Where(Function(item) item.Selected).Select(Function(item) item.Value).ToArray()
             If chosen.Length = 0 Then Continue For
-            sql &= " and " & Columns(i) & " = any(@p" & values.Count & ")"
+            sql &= " and " & Columns(i).Replace("a.", accountAlias & ".") & " = any(@p" & values.Count & ")"
             values.Add(chosen)
         Next
         Return sql
