@@ -1090,7 +1090,7 @@ Namespace Global.ASP
             ' in the browser. Pasted text still posts as is, so server code reading it cannot
             ' assume digits.
             CType(box, IAttributeAccessor).SetAttribute("placeholder", "Enter Days")
-            CType(box, IAttributeAccessor).SetAttribute("Style", "width: 100%; padding: 10px 12px; border: 1px solid #ccc; border-radius: 6px; font-size: 14px; outline: none; box-sizing: border-box; background: #fff; outline: none; transition: 0.3s;")
+            CType(box, IAttributeAccessor).SetAttribute("Style", "width: 100%; padding: 10px 12px; border: 1px solid #ccc; border-radius: 6px; font-size: 14px; outline: none; box-sizing: border-box; background: #fff; transition: 0.3s;")
             box.CssClass = "input"
             CType(box, IAttributeAccessor).SetAttribute("onkeypress", "return onlyNumbers(event)")
             Return box

@@ -1094,7 +1094,7 @@ Namespace Global.ASP
             __ctrl.ID = "txtreminderdate"
             ' Takes a count of days, as the placeholder says, not a date.
             CType(__ctrl, IAttributeAccessor).SetAttribute("placeholder", "Enter Days")
-            CType(__ctrl, IAttributeAccessor).SetAttribute("Style", "width: 100%; padding: 10px 12px; border: 1px solid #ccc; border-radius: 6px; font-size: 14px; outline: none; box-sizing: border-box; background: #fff; outline: none; transition: 0.3s;")
+            CType(__ctrl, IAttributeAccessor).SetAttribute("Style", "width: 100%; padding: 10px 12px; border: 1px solid #ccc; border-radius: 6px; font-size: 14px; outline: none; box-sizing: border-box; background: #fff; transition: 0.3s;")
             __ctrl.CssClass = "input"
             ' onlyNumbers rejects key codes above 31 that fall outside 48-57 ('0' to '9'). So '.'
             ' (46) and '-' (45) never reach the box, and only whole day counts can be typed.

@@ -1111,7 +1111,7 @@ Public Class collection_aspx
         ctrl.ID = "txtreminderdate"
         ' The placeholder asks for a number of days, not a date, though the ID says date.
         DirectCast(ctrl, IAttributeAccessor).SetAttribute("placeholder", "Enter Days")
-        DirectCast(ctrl, IAttributeAccessor).SetAttribute("Style", "width: 100%; padding: 10px 12px; border: 1px solid #ccc; border-radius: 6px; font-size: 14px; outline: none; box-sizing: border-box; background: #fff; outline: none; transition: 0.3s;")
+        DirectCast(ctrl, IAttributeAccessor).SetAttribute("Style", "width: 100%; padding: 10px 12px; border: 1px solid #ccc; border-radius: 6px; font-size: 14px; outline: none; box-sizing: border-box; background: #fff; transition: 0.3s;")
         ctrl.CssClass = "input"
         ' onlyNumbers filters keystrokes in the browser only. Pasted text, or a post sent without
         ' script, can still carry non-digits or an empty value, so the code reading this box must
