@@ -69,7 +69,8 @@ Public Class Inactiveparty
             drpselectformate.DataValueField = "id"
             drpselectformate.DataBind()
         End If
-        If Request.Form("__EVENTTARGET") = hdnCallAccountId.UniqueID Then OpenCall(CInt(Request.Form("__EVENTARGUMENT")))
+        Dim opened = CallLog.Opened(hdnCallAccountId)
+        If opened.HasValue Then OpenCall(opened.Value)
     End Sub
 
     Private shownRows As Integer
@@ -118,7 +119,7 @@ Public Class Inactiveparty
                       "</td><td>" & r.LastBill.ToString("dd/MM/yyyy", CultureInfo.InvariantCulture) & "</td><td align=""right"">" & r.Days &
                       "</td><td align=""right"">" & If(r.AverageDays.HasValue, r.AverageDays.Value.ToString("0", CultureInfo.InvariantCulture), "") &
                       "</td><td align=""right"">" & r.Party.Balance(True, True, False).ToString("0.00", CultureInfo.InvariantCulture) & "</td>" &
-                      If(forExport, "", "<td><a href=""javascript:" & ClientScript.GetPostBackEventReference(hdnCallAccountId, id) & """>Call</a></td>") & "</tr>")
+                      If(forExport, "", "<td>" & CallLog.Link(hdnCallAccountId, r.Party.Id, "Call") & "</td>") & "</tr>")
         Next
         Return sb.Append("</table>").ToString()
     End Function
@@ -203,52 +204,48 @@ Public Class Inactiveparty
 
     ''' <summary>Opens the call panel on a party: its name, mobile, closing balance, last call and the remarks to pick from.</summary>
     Private Sub OpenCall(partyId As Integer)
-        Dim party = Db.Table("select accountname, mobile1 from accounts where field01 = @p0 and companyno = @p1", partyId, CompanyNo).Rows(0)
+        Dim party = Receivables.Parties(CompanyNo, "DEBTORS", Today).FirstOrDefault(Function(p) p.Id = partyId)
+        If party Is Nothing Then Return
         hdnCallAccountId.Value = partyId.ToString()
-        lblCallName.Text = HttpUtility.HtmlEncode(party("accountname"))
-        lblCallMobile.Text = HttpUtility.HtmlEncode(party("mobile1"))
-        lblCallClosing.Text = InactiveCalls.Closing(CompanyNo, partyId).ToString("0.00", CultureInfo.InvariantCulture)
+        lblCallName.Text = HttpUtility.HtmlEncode(party.Name)
+        lblCallMobile.Text = HttpUtility.HtmlEncode(party.Account("mobile1"))
+        lblCallClosing.Text = party.Balance(True, True, False).ToString("0.00", CultureInfo.InvariantCulture)
         For Each box In {txtCallReminderDays, txtCallPromise, txtCallRemarks, txtCallOtherRemark}
             box.Text = ""
         Next
         ltCallHistory.Text = ""
-        BindCall()
+        grdLastCall.DataSource = CallLog.Calls(CompanyNo, partyId, 1)
+        grdLastCall.DataBind()
+        BindRemarks()
     End Sub
 
-    Private Sub BindCall()
-        grdLastCall.DataSource = InactiveCalls.LastCall(CompanyNo, CInt(hdnCallAccountId.Value))
-        grdLastCall.DataBind()
-        rptCallRemarks.DataSource = InactiveCalls.Remarks(CompanyNo)
+    Private Sub BindRemarks()
+        rptCallRemarks.DataSource = CallLog.Remarks(CompanyNo)
         rptCallRemarks.DataBind()
     End Sub
 
     ''' <summary>More History: every call of the party.</summary>
     Protected Sub btnCallHistory_Click(sender As Object, e As EventArgs)
-        If hdnCallAccountId.Value <> "" Then ltCallHistory.Text = InactiveCalls.HistoryHtml(CompanyNo, CInt(hdnCallAccountId.Value))
-    End Sub
-
-    ''' <summary>Add Remarks: the typed remark joins the company's list.</summary>
-    Protected Sub btnAddCallRemark_Click(sender As Object, e As EventArgs)
-        If txtCallRemarks.Text.Trim() = "" Then
-            Ui.Alert(Me, "Please enter a remark.")
-            Return
-        End If
-        InactiveCalls.AddRemark(CompanyNo, txtCallRemarks.Text.Trim())
-        rptCallRemarks.DataSource = InactiveCalls.Remarks(CompanyNo)
-        rptCallRemarks.DataBind()
-    End Sub
-
-    ''' <summary>Save: the call with its reminder (today + the days), promise and remarks.</summary>
-    Protected Sub btnSaveCall_Click(sender As Object, e As EventArgs)
         If hdnCallAccountId.Value = "" Then
             Ui.Alert(Me, "Please select a party.")
             Return
         End If
-        Dim reminderDays As Integer, promise As Decimal
-        Integer.TryParse(txtCallReminderDays.Text.Trim(), reminderDays)
-        Decimal.TryParse(txtCallPromise.Text.Trim(), NumberStyles.Number, CultureInfo.InvariantCulture, promise)
-        InactiveCalls.Save(CompanyNo, CInt(hdnCallAccountId.Value), Today.AddDays(reminderDays), txtCallRemarks.Text.Trim(), txtCallOtherRemark.Text.Trim(), promise, 0D, CStr(Session("UserName")))
-        OpenCall(CInt(hdnCallAccountId.Value))
-        Ui.Alert(Me, "Call saved.")
+        Dim sb As New Text.StringBuilder("<table border=""1"" cellpadding=""2""><tr><th>Call Date</th><th>Reminder</th><th>Remarks</th><th>Other Remarks</th><th>Promise</th></tr>")
+        For Each c As DataRow In CallLog.Calls(CompanyNo, CInt(hdnCallAccountId.Value)).Rows
+            sb.Append("<tr><td>" & CallDate(c("CALLDATE")) & "</td><td>" & CallDate(c("REMINDERDATE")) & "</td><td>" & HttpUtility.HtmlEncode(c("REMARKS")) & "</td><td>" &
+                      HttpUtility.HtmlEncode(c("EXTRA_REMARKS")) & "</td><td align=""right"">" & CDec(c("PROMISEBILL")).ToString("0.00", CultureInfo.InvariantCulture) & "</td></tr>")
+        Next
+        ltCallHistory.Text = sb.Append("</table>").ToString()
+    End Sub
+
+    Protected Sub btnAddCallRemark_Click(sender As Object, e As EventArgs)
+        Dim refusal = CallLog.AddRemark(CompanyNo, txtCallRemarks.Text)
+        If refusal Is Nothing Then BindRemarks() Else Ui.Alert(Me, refusal)
+    End Sub
+
+    ''' <summary>Save: the call dated today, its reminder txtCallReminderDays days later, the promise and remarks; the panel shows it as the last call.</summary>
+    Protected Sub btnSaveCall_Click(sender As Object, e As EventArgs)
+        Dim refusal = CallLog.Save(CompanyNo, hdnCallAccountId.Value, txtCallReminderDays.Text, txtCallPromise.Text, "", txtCallRemarks.Text, txtCallOtherRemark.Text, CStr(Session("UserName")))
+        If refusal Is Nothing Then OpenCall(CInt(hdnCallAccountId.Value)) Else Ui.Alert(Me, refusal)
     End Sub
 End Class

@@ -34,12 +34,6 @@ Partial Public Class NewOutstandingAnalysis
         End Get
     End Property
 
-    ''' <summary>The date a TextMode=Date box posts (yyyy-MM-dd); today when it is empty or not a date.</summary>
-    Private Shared Function DateOf(box As TextBox) As Date
-        Dim value As Date
-        Return If(Date.TryParseExact(box.Text, "yyyy-MM-dd", CultureInfo.InvariantCulture, DateTimeStyles.None, value), value, Today)
-    End Function
-
     Protected Sub Page_Load(sender As Object, e As EventArgs)
         If Not IsPostBack Then
             txtFromDate.Text = CDate(Session("YearFrom")).ToString("yyyy-MM-dd", CultureInfo.InvariantCulture)
@@ -63,7 +57,7 @@ Partial Public Class NewOutstandingAnalysis
 
     ''' <summary>The parties as filtered, with their dues, buying and status.</summary>
     Private Function Report() As List(Of Row)
-        Dim fromDate = DateOf(txtFromDate), toDate = DateOf(txtToDate)
+        Dim fromDate = DateBoxes.IsoDate(txtFromDate.Text, Today), toDate = DateBoxes.IsoDate(txtToDate.Text, Today)
         Dim sales = Db.Table("select partyid, count(*) filter (where field02 >= @p1) as bills, coalesce(sum(field06) filter (where field02 >= @p1), 0) as amount, max(field02) as lastbill " &
                              "from vouchers where companyno = @p0 and field98 = 'Sales' and field02 <= @p2 group by partyid", CompanyNo, fromDate, toDate).Rows.Cast(Of DataRow)().ToDictionary(Function(r) CInt(r("partyid")))
         Dim result As New List(Of Row)
@@ -110,7 +104,7 @@ Partial Public Class NewOutstandingAnalysis
 
     ''' <summary>The popup: the party's pending bills on To and its purchases From-To.</summary>
     Private Sub ShowParty(partyId As Integer)
-        Dim fromDate = DateOf(txtFromDate), toDate = DateOf(txtToDate)
+        Dim fromDate = DateBoxes.IsoDate(txtFromDate.Text, Today), toDate = DateBoxes.IsoDate(txtToDate.Text, Today)
         Dim party = Receivables.Parties(CompanyNo, "DEBTORS", toDate).FirstOrDefault(Function(p) p.Id = partyId)
         If party Is Nothing Then Return
         ltPopupTitle.Text = HttpUtility.HtmlEncode(party.Name)
