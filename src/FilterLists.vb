@@ -1,22 +1,22 @@
 ''' <summary>
-''' The party filter lists of Outstanding Analysis (new and old) and Inactive Party: filled from the
-''' receivable (DEBTORS) parties like the Receivable family's (PartyReportPage.Fill keeps the ticks and
-''' encodes the names); a page keeps the values applied by a list's Ok and keeps a party whose value is among them.
+''' The party filter lists of the Receivable family, Outstanding Analysis (new and old) and Inactive Party:
+''' filled from the parties of a group nature (PartyReportPage.Fill keeps the ticks and encodes the names);
+''' a page keeps the values applied by a list's Ok and keeps a party whose value is among them.
 ''' </summary>
 Public Module FilterLists
-    Private Const Debtors As String = " from accounts a join acgroups g on g.field01 = a.groupid where a.companyno = @p0 and g.nature = 'DEBTORS'"
+    Private Const Parties As String = " from accounts a join acgroups g on g.field01 = a.groupid where a.companyno = @p0 and g.nature = @p1"
 
     ''' <summary>A list's items (text, value): names and ids for "party" and "group", else the distinct values of the account field.</summary>
-    Public Function Rows(companyNo As Integer, field As String) As DataTable
+    Public Function Rows(companyNo As Integer, field As String, Optional nature As String = "DEBTORS") As DataTable
         Select Case field
-            Case "party" : Return Db.Table("select a.accountname, a.field01" & Debtors & " order by 1, 2", companyNo)
-            Case "group" : Return Db.Table("select distinct g.field02, g.field01" & Debtors & " order by 1, 2", companyNo)
-            Case Else : Return Db.Table("select distinct a." & field & ", a." & field & Debtors & " and coalesce(a." & field & ", '') <> '' order by 1", companyNo)
+            Case "party" : Return Db.Table("select a.accountname, a.field01" & Parties & " order by 1, 2", companyNo, nature)
+            Case "group" : Return Db.Table("select distinct g.field02, g.field01" & Parties & " order by 1, 2", companyNo, nature)
+            Case Else : Return Db.Table("select distinct a." & field & ", a." & field & Parties & " and coalesce(a." & field & ", '') <> '' order by 1", companyNo, nature)
         End Select
     End Function
 
-    Public Sub Fill(list As CheckBoxList, companyNo As Integer, field As String)
-        PartyReportPage.Fill(list, Rows(companyNo, field))
+    Public Sub Fill(list As CheckBoxList, companyNo As Integer, field As String, Optional nature As String = "DEBTORS")
+        PartyReportPage.Fill(list, Rows(companyNo, field, nature))
     End Sub
 
     ''' <summary>The ticked values of a list (every one when its Select All is ticked).</summary>

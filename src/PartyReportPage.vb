@@ -143,12 +143,10 @@ Public MustInherit Class PartyReportPage
 
     ''' <summary>The lists of the filters, from the parties of the page's groups; ticks are kept.</summary>
     Protected Sub FillFilters()
-        Const Parties = " from accounts a join acgroups g on g.field01 = a.groupid where a.companyno = @p0 and g.nature = @p1"
-        For Each pair In {Tuple.Create(chkrefparty, "refparty"), Tuple.Create(chksalesman, "salesman"), Tuple.Create(chkcity, "city"), Tuple.Create(chkarea, "area"), Tuple.Create(chkstate, "state")}
-            Fill(pair.Item1, Db.Table("select distinct a." & pair.Item2 & ", a." & pair.Item2 & Parties & " and coalesce(a." & pair.Item2 & ", '') <> '' order by 1", CompanyNo, Nature))
+        For Each pair In {Tuple.Create(chkrefparty, "refparty"), Tuple.Create(chksalesman, "salesman"), Tuple.Create(chkcity, "city"), Tuple.Create(chkarea, "area"),
+                          Tuple.Create(chkstate, "state"), Tuple.Create(chkparty, "party"), Tuple.Create(chkgroup, "group")}
+            FilterLists.Fill(pair.Item1, CompanyNo, pair.Item2, Nature)
         Next
-        Fill(chkparty, Db.Table("select a.accountname, a.field01" & Parties & " order by 1, 2", CompanyNo, Nature))
-        Fill(chkgroup, Db.Table("select distinct g.field02, g.field01" & Parties & " order by 1, 2", CompanyNo, Nature))
     End Sub
 
     Friend Shared Sub Fill(list As CheckBoxList, rows As DataTable)
@@ -172,8 +170,7 @@ Public MustInherit Class PartyReportPage
 
     ''' <summary>Whether the party's value passes the list's filter: nothing or every item applied keeps every party.</summary>
     Private Function Keeps(list As CheckBoxList, value As Object) As Boolean
-        Dim values = Applied(list)
-        Return values.Length = 0 OrElse values.Length = list.Items.Count OrElse values.Contains(Convert.ToString(value))
+        Return FilterLists.Keeps(Applied(list), list, value)
     End Function
 
     ''' <summary>The page's parties with their pending bills as on txtDate, narrowed by the applied filters.</summary>
