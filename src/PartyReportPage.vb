@@ -143,15 +143,21 @@ Public MustInherit Class PartyReportPage
 
     ''' <summary>The lists of the filters, from the parties of the page's groups; ticks are kept.</summary>
     Protected Sub FillFilters()
-        Const Parties = " from accounts a join acgroups g on g.field01 = a.groupid where a.companyno = @p0 and g.nature = @p1"
-        For Each pair In {Tuple.Create(chkrefparty, "refparty"), Tuple.Create(chksalesman, "salesman"), Tuple.Create(chkcity, "city"), Tuple.Create(chkarea, "area"), Tuple.Create(chkstate, "state")}
-            Fill(pair.Item1, Db.Table("select distinct a." & pair.Item2 & ", a." & pair.Item2 & Parties & " and coalesce(a." & pair.Item2 & ", '') <> '' order by 1", CompanyNo, Nature))
-        Next
-        Fill(chkparty, Db.Table("select a.accountname, a.field01" & Parties & " order by 1, 2", CompanyNo, Nature))
-        Fill(chkgroup, Db.Table("select distinct g.field02, g.field01" & Parties & " order by 1, 2", CompanyNo, Nature))
+        FillFilters(CompanyNo, Nature, chkrefparty, chksalesman, chkparty, chkcity, chkarea, chkstate, chkgroup)
     End Sub
 
-    Private Sub Fill(list As CheckBoxList, rows As DataTable)
+    ''' <summary>The seven filter lists, from the company's parties of the groups of a nature ("": of every group); ticks are kept.</summary>
+    Public Shared Sub FillFilters(companyNo As Integer, nature As String, chkrefparty As CheckBoxList, chksalesman As CheckBoxList, chkparty As CheckBoxList,
+                                  chkcity As CheckBoxList, chkarea As CheckBoxList, chkstate As CheckBoxList, chkgroup As CheckBoxList)
+        Const Parties = " from accounts a join acgroups g on g.field01 = a.groupid where a.companyno = @p0 and (@p1 = '' or g.nature = @p1)"
+        For Each pair In {Tuple.Create(chkrefparty, "refparty"), Tuple.Create(chksalesman, "salesman"), Tuple.Create(chkcity, "city"), Tuple.Create(chkarea, "area"), Tuple.Create(chkstate, "state")}
+            Fill(pair.Item1, Db.Table("select distinct a." & pair.Item2 & ", a." & pair.Item2 & Parties & " and coalesce(a." & pair.Item2 & ", '') <> '' order by 1", companyNo, nature))
+        Next
+        Fill(chkparty, Db.Table("select a.accountname, a.field01" & Parties & " order by 1, 2", companyNo, nature))
+        Fill(chkgroup, Db.Table("select distinct g.field02, g.field01" & Parties & " order by 1, 2", companyNo, nature))
+    End Sub
+
+    Private Shared Sub Fill(list As CheckBoxList, rows As DataTable)
         Dim ticked = list.Items.Cast(Of ListItem)().Where(Function(i) i.Selected).Select(Function(i) i.Value).ToList()
         list.Items.Clear()
         For Each row As DataRow In rows.Rows
