@@ -1,10 +1,10 @@
 ''' <summary>
 ''' The party filter lists of the Receivable family, Outstanding Analysis (new and old) and Inactive Party:
-''' filled from the parties of a group nature (PartyReportPage.Fill keeps the ticks and encodes the names);
+''' filled from the parties of a group nature ("": every group; PartyReportPage.Fill keeps the ticks and encodes the names);
 ''' a page keeps the values applied by a list's Ok and keeps a party whose value is among them.
 ''' </summary>
 Public Module FilterLists
-    Private Const Parties As String = " from accounts a join acgroups g on g.field01 = a.groupid where a.companyno = @p0 and g.nature = @p1"
+    Private Const Parties As String = " from accounts a join acgroups g on g.field01 = a.groupid where a.companyno = @p0 and (@p1 = '' or g.nature = @p1)"
 
     ''' <summary>A list's items (text, value): names and ids for "party" and "group", else the distinct values of the account field.</summary>
     Public Function Rows(companyNo As Integer, field As String, Optional nature As String = "DEBTORS") As DataTable

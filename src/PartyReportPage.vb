@@ -143,9 +143,15 @@ Public MustInherit Class PartyReportPage
 
     ''' <summary>The lists of the filters, from the parties of the page's groups; ticks are kept.</summary>
     Protected Sub FillFilters()
+        FillFilters(CompanyNo, Nature, chkrefparty, chksalesman, chkparty, chkcity, chkarea, chkstate, chkgroup)
+    End Sub
+
+    ''' <summary>The seven filter lists, from the company's parties of the groups of a nature ("": of every group); ticks are kept.</summary>
+    Public Shared Sub FillFilters(companyNo As Integer, nature As String, chkrefparty As CheckBoxList, chksalesman As CheckBoxList, chkparty As CheckBoxList,
+                                  chkcity As CheckBoxList, chkarea As CheckBoxList, chkstate As CheckBoxList, chkgroup As CheckBoxList)
         For Each pair In {Tuple.Create(chkrefparty, "refparty"), Tuple.Create(chksalesman, "salesman"), Tuple.Create(chkcity, "city"), Tuple.Create(chkarea, "area"),
                           Tuple.Create(chkstate, "state"), Tuple.Create(chkparty, "party"), Tuple.Create(chkgroup, "group")}
-            FilterLists.Fill(pair.Item1, CompanyNo, pair.Item2, Nature)
+            FilterLists.Fill(pair.Item1, companyNo, pair.Item2, nature)
         Next
     End Sub
 
