@@ -92,11 +92,12 @@ Public Class MasterPage
         End Get
     End Property
 
+    ''' <summary>Runs before the content page loads, so no page reads a session that isn't there.</summary>
+    Protected Sub Page_Init(sender As Object, e As EventArgs)
+        If Session("LoginId") Is Nothing OrElse Session("CompanyNo") Is Nothing Then Response.Redirect("~/LOGIN.aspx", True)
+    End Sub
+
     Protected Sub Page_Load(sender As Object, e As EventArgs)
-        If Session("LoginId") Is Nothing OrElse Session("CompanyNo") Is Nothing Then
-            Response.Redirect("~/LOGIN.aspx", True)
-            Return
-        End If
         For Each link In InsightLinks
             link.Key.NavigateUrl = link.Value
         Next

@@ -44,7 +44,7 @@ Public Class CompanyTests
         Assert.Contains("href=""PriceList.aspx""", page.Html)
         page = browser.Post(page, eventTarget:="btnLogout")
         Assert.EndsWith("/LOGIN.aspx", page.Url.AbsolutePath)
-        Assert.EndsWith("/LOGIN.aspx", browser.Get("PriceList.aspx").Url.AbsolutePath)
+        Assert.EndsWith("/LOGIN.aspx", browser.Get("RECEIVABLE.aspx").Url.AbsolutePath)
         Assert.EndsWith("/LOGIN.aspx", browser.Get("CompanyList.aspx").Url.AbsolutePath)
     End Sub
 
