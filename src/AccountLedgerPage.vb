@@ -154,9 +154,8 @@ Public MustInherit Class AccountLedgerPage
             Say(message)
             Return
         End If
-        PreviewLiteral.Text = String.Concat(parties.Select(Function(r) "<p><b>" & HttpUtility.HtmlEncode(r("accountname")) & "</b> (" &
-            HttpUtility.HtmlEncode(String.Join(", ", WhatsApp.Mobiles(CInt(r("field01")), drpmobile.SelectedValue))) & ")<br />" &
-            HttpUtility.HtmlEncode(WhatsApp.Preview(CInt(Template.SelectedValue), Values(r))).Replace(vbLf, "<br />") & "</p>"))
+        PreviewLiteral.Text = String.Concat(parties.Select(Function(r) WhatsApp.PreviewHtml(CInt(r("field01")), Convert.ToString(r("accountname")), drpmobile.SelectedValue,
+            WhatsApp.Preview(CInt(Template.SelectedValue), Values(r)))))
     End Sub
 
     ''' <summary>Send: each ticked party's message to its numbers with its ledger PDF attached.</summary>
@@ -171,14 +170,9 @@ Public MustInherit Class AccountLedgerPage
         Dim failures As New List(Of String)
         For Each r In parties
             Dim name = Convert.ToString(r("accountname"))
-            Dim text = WhatsApp.Preview(CInt(Template.SelectedValue), Values(r))
-            Dim ledger = Export.PdfBytes(LedgerHtml(CInt(r("field01"))), WhatsAppLandscape)
-            Dim mobiles = WhatsApp.Mobiles(CInt(r("field01")), drpmobile.SelectedValue)
-            If mobiles.Count = 0 Then failures.Add("No mobile number for " & name & ".")
-            For Each mobile In mobiles
-                Dim refusal = WhatsApp.Send(CompanyNo, mobile, text, "Ledger " & name & ".pdf", ledger)
-                If refusal Is Nothing Then sent += 1 Else failures.Add(refusal)
-            Next
+            Dim partyId = CInt(r("field01"))
+            sent += WhatsApp.SendToParty(CompanyNo, partyId, name, drpmobile.SelectedValue, WhatsApp.Preview(CInt(Template.SelectedValue), Values(r)), failures,
+                                         "Ledger " & name & ".pdf", Function() Export.PdfBytes(LedgerHtml(partyId), WhatsAppLandscape))
         Next
         Say(String.Join(vbLf, {"Sent " & sent & " message(s)."}.Concat(failures)))
     End Sub

@@ -163,15 +163,9 @@ Public Class Dashboard
         Dim sent = 0
         Dim failures As New List(Of String)
         For Each party In parties
-            Dim mobiles = WhatsApp.Mobiles(party.Key, drpmobile.SelectedValue)
-            If mobiles.Count = 0 Then failures.Add("No mobile number for " & party.Value("PartyName") & ".")
-            Dim pdf As Byte() = Nothing
-            If chkledger.Checked AndAlso mobiles.Count > 0 Then pdf = PartyLedger.Pdf(companyNo, party.Key, yearFrom, yearTo, drppageoriantation IsNot Nothing AndAlso drppageoriantation.SelectedValue = "landscape")
-            Dim message = WhatsApp.Preview(CInt(drpselectformate.SelectedValue), party.Value)
-            For Each mobile In mobiles
-                Dim why = WhatsApp.Send(companyNo, mobile, message, If(pdf Is Nothing, Nothing, party.Value("PartyName") & " Ledger.pdf"), pdf)
-                If why Is Nothing Then sent += 1 Else failures.Add(why)
-            Next
+            Dim partyId = party.Key
+            sent += WhatsApp.SendToParty(companyNo, partyId, party.Value("PartyName"), drpmobile.SelectedValue, WhatsApp.Preview(CInt(drpselectformate.SelectedValue), party.Value), failures,
+                party.Value("PartyName") & " Ledger.pdf", Function() If(chkledger.Checked, PartyLedger.Pdf(companyNo, partyId, yearFrom, yearTo, drppageoriantation IsNot Nothing AndAlso drppageoriantation.SelectedValue = "landscape"), Nothing))
         Next
         ltwpopup.Text = HttpUtility.HtmlEncode(sent & " message(s) sent. " & String.Join(" ", failures))
     End Sub

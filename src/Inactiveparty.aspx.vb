@@ -170,9 +170,8 @@ Public Class Inactiveparty
     Protected Sub btnPreview_Click(sender As Object, e As EventArgs)
         Dim message As String = Nothing
         Dim rows = Chosen(message)
-        ltrPreview.Text = If(rows Is Nothing, HttpUtility.HtmlEncode(message), String.Concat(rows.Select(Function(r) "<p><b>" & HttpUtility.HtmlEncode(r.Party.Name) & "</b> (" &
-            HttpUtility.HtmlEncode(String.Join(", ", WhatsApp.Mobiles(r.Party.Id, drpmobile.SelectedValue))) & ")<br />" &
-            HttpUtility.HtmlEncode(WhatsApp.Preview(CInt(drpselectformate.SelectedValue), Values(r))).Replace(vbLf, "<br />") & "</p>")))
+        ltrPreview.Text = If(rows Is Nothing, HttpUtility.HtmlEncode(message), String.Concat(rows.Select(Function(r) WhatsApp.PreviewHtml(r.Party.Id, r.Party.Name, drpmobile.SelectedValue,
+            WhatsApp.Preview(CInt(drpselectformate.SelectedValue), Values(r))))))
     End Sub
 
     Protected Sub btnwhatsapp_Click(sender As Object, e As EventArgs)
@@ -185,12 +184,7 @@ Public Class Inactiveparty
         Dim sent = 0
         Dim failures As New List(Of String)
         For Each r In rows
-            Dim mobiles = WhatsApp.Mobiles(r.Party.Id, drpmobile.SelectedValue)
-            If mobiles.Count = 0 Then failures.Add("No mobile number for " & r.Party.Name & ".")
-            For Each mobile In mobiles
-                Dim refusal = WhatsApp.Send(CompanyNo, mobile, WhatsApp.Preview(CInt(drpselectformate.SelectedValue), Values(r)))
-                If refusal Is Nothing Then sent += 1 Else failures.Add(refusal)
-            Next
+            sent += WhatsApp.SendToParty(CompanyNo, r.Party.Id, r.Party.Name, drpmobile.SelectedValue, WhatsApp.Preview(CInt(drpselectformate.SelectedValue), Values(r)), failures)
         Next
         ltrPreview.Text = HttpUtility.HtmlEncode("Sent " & sent & " message(s).") & String.Concat(failures.Select(Function(f) "<br />" & HttpUtility.HtmlEncode(f)))
     End Sub

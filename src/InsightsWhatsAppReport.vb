@@ -60,12 +60,7 @@ Public MustInherit Class InsightsWhatsAppReport
         End If
         Dim sent = 0, problems As New List(Of String)
         For Each partyId In filled.Keys
-            Dim mobiles = WhatsApp.Mobiles(partyId, drpmobile.SelectedValue)
-            If mobiles.Count = 0 Then problems.Add("No mobile number for " & filled(partyId).Key & ".")
-            For Each mobile In mobiles
-                Dim problem = WhatsApp.Send(CompanyNo, mobile, filled(partyId).Value)
-                If problem Is Nothing Then sent += 1 Else problems.Add(problem)
-            Next
+            sent += WhatsApp.SendToParty(CompanyNo, partyId, filled(partyId).Key, drpmobile.SelectedValue, filled(partyId).Value, problems)
         Next
         ltrPreview.Text = Enc(String.Join(" ", {"Sent " & sent & " message(s)."}.Concat(problems)))
     End Sub

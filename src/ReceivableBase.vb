@@ -203,9 +203,7 @@ Public MustInherit Class ReceivableBase
             ltrPreview.Text = HttpUtility.HtmlEncode(message)
             Return
         End If
-        ltrPreview.Text = String.Concat(parties.Select(Function(p) "<p><b>" & HttpUtility.HtmlEncode(p.Name) & "</b> (" &
-            HttpUtility.HtmlEncode(String.Join(", ", WhatsApp.Mobiles(p.Id, drpmobile.SelectedValue))) & ")<br />" &
-            HttpUtility.HtmlEncode(WhatsApp.Preview(CInt(drpselectformate.SelectedValue), Values(p))).Replace(vbLf, "<br />") & "</p>"))
+        ltrPreview.Text = String.Concat(parties.Select(Function(p) WhatsApp.PreviewHtml(p.Id, p.Name, drpmobile.SelectedValue, WhatsApp.Preview(CInt(drpselectformate.SelectedValue), Values(p)))))
     End Sub
 
     ''' <summary>Send: each ticked party's message to its numbers, with its ledger PDF when "Send With Ledger" is ticked.</summary>
@@ -219,15 +217,9 @@ Public MustInherit Class ReceivableBase
         Dim sent = 0
         Dim failures As New List(Of String)
         For Each party In parties
-            Dim text = WhatsApp.Preview(CInt(drpselectformate.SelectedValue), Values(party))
-            Dim ledger As Byte() = Nothing
-            If chkledger.Checked Then ledger = PartyLedger.Pdf(CompanyNo, party.Id, CDate(Session("YearFrom")), AsOn, Landscape, chkdetail.Checked, chkpdetail.Checked, chkexp.Checked, chkviewsummary.Checked)
-            Dim mobiles = WhatsApp.Mobiles(party.Id, drpmobile.SelectedValue)
-            If mobiles.Count = 0 Then failures.Add("No mobile number for " & party.Name & ".")
-            For Each mobile In mobiles
-                Dim refusal = WhatsApp.Send(CompanyNo, mobile, text, If(ledger Is Nothing, Nothing, "Ledger " & party.Name & ".pdf"), ledger)
-                If refusal Is Nothing Then sent += 1 Else failures.Add(refusal)
-            Next
+            Dim partyId = party.Id
+            sent += WhatsApp.SendToParty(CompanyNo, partyId, party.Name, drpmobile.SelectedValue, WhatsApp.Preview(CInt(drpselectformate.SelectedValue), Values(party)), failures,
+                "Ledger " & party.Name & ".pdf", Function() If(chkledger.Checked, PartyLedger.Pdf(CompanyNo, partyId, CDate(Session("YearFrom")), AsOn, Landscape, chkdetail.Checked, chkpdetail.Checked, chkexp.Checked, chkviewsummary.Checked), Nothing))
         Next
         ltrPreview.Text = HttpUtility.HtmlEncode("Sent " & sent & " message(s).") & String.Concat(failures.Select(Function(f) "<br />" & HttpUtility.HtmlEncode(f)))
     End Sub

@@ -74,6 +74,33 @@ Public Module WhatsApp
         End Try
     End Function
 
+    ''' <summary>
+    ''' Sends a party's message to each of its numbers for the mobile option; a party without one is skipped and
+    ''' said so. What went wrong is added to failures; returns how many were sent. The attachment is made only
+    ''' when the party has a number.
+    ''' </summary>
+    Public Function SendToParty(companyNo As Integer, partyId As Integer, partyName As String, mobileOption As String, message As String,
+                                failures As List(Of String), Optional attachmentName As String = Nothing, Optional attachment As Func(Of Byte()) = Nothing) As Integer
+        Dim numbers = Mobiles(partyId, mobileOption)
+        If numbers.Count = 0 Then
+            failures.Add("No mobile number for " & partyName & ".")
+            Return 0
+        End If
+        Dim file = If(attachment Is Nothing, Nothing, attachment())
+        Dim sent = 0
+        For Each mobile In numbers
+            Dim refusal = Send(companyNo, mobile, message, If(file Is Nothing, Nothing, attachmentName), file)
+            If refusal Is Nothing Then sent += 1 Else failures.Add(refusal)
+        Next
+        Return sent
+    End Function
+
+    ''' <summary>A party's preview as the report pages show it: name, the numbers it would go to, the message.</summary>
+    Public Function PreviewHtml(partyId As Integer, partyName As String, mobileOption As String, message As String) As String
+        Return "<p><b>" & HttpUtility.HtmlEncode(partyName) & "</b> (" & HttpUtility.HtmlEncode(String.Join(", ", Mobiles(partyId, mobileOption))) & ")<br />" &
+               HttpUtility.HtmlEncode(message).Replace(vbLf, "<br />") & "</p>"
+    End Function
+
     ''' <summary>The WhatsApp login the API mode uses, by the company's login scope.</summary>
     Public Function Scope(companyNo As Integer, loginScope As String) As String
         Select Case loginScope
