@@ -4,53 +4,21 @@
 ''' classed Regular, Due, Stopped or One Time.
 ''' </summary>
 Public Class PartyBuyingPattern
-    Inherits System.Web.UI.Page
+    Inherits FilterListReport
 
     Protected WithEvents txtAsOn As TextBox
     Protected WithEvents drpMonths As DropDownList
     Protected WithEvents drpStatus As DropDownList
     Protected WithEvents txtSearch As TextBox
-    Protected WithEvents btnShow As Button
-    Protected WithEvents btnExcel As Button
-    Protected WithEvents chkGroup As CheckBoxList
-    Protected WithEvents chkCity As CheckBoxList
-    Protected WithEvents chkArea As CheckBoxList
-    Protected WithEvents chkState As CheckBoxList
-    Protected WithEvents chkRefParty As CheckBoxList
-    Protected WithEvents pnlRefParty As Panel
-    Protected WithEvents chkSalesman As CheckBoxList
-    Protected WithEvents pnlSalesman As Panel
-    Protected WithEvents btnClearFilters As LinkButton
-    Protected WithEvents ltReport As Literal
 
-    Private ReadOnly Property Filters As PartyFilterLists
+    Protected Overrides ReadOnly Property ReportName As String
         Get
-            Return New PartyFilterLists(chkGroup, chkCity, chkArea, chkState, chkRefParty, chkSalesman)
+            Return "PartyBuyingPattern"
         End Get
     End Property
 
-    Protected Sub Page_Load(sender As Object, e As EventArgs)
-        If IsPostBack Then Return
+    Protected Overrides Sub Prepare()
         txtAsOn.Text = Today.ToString("yyyy-MM-dd")
-        Filters.Fill(CInt(Session("CompanyNo")), pnlRefParty, pnlSalesman)
-        ltReport.Text = Report()
-    End Sub
-
-    Protected Sub btnShow_Click(sender As Object, e As EventArgs)
-        ltReport.Text = Report()
-    End Sub
-
-    Protected Sub Filter_Changed(sender As Object, e As EventArgs)
-        ltReport.Text = Report()
-    End Sub
-
-    Protected Sub btnClearFilters_Click(sender As Object, e As EventArgs)
-        Filters.Clear()
-        ltReport.Text = Report()
-    End Sub
-
-    Protected Sub btnExcel_Click(sender As Object, e As EventArgs)
-        Export.Excel(Response, Report(), "PartyBuyingPattern")
     End Sub
 
     ''' <summary>One Time: bought once; Regular: within its usual gap; Due: past it; Stopped: past twice the gap.</summary>
@@ -60,7 +28,7 @@ Public Class PartyBuyingPattern
         Return If(since <= 2 * gap, "Due", "Stopped")
     End Function
 
-    Private Function Report() As String
+    Protected Overrides Function Report() As String
         Dim asOn = DateBoxes.IsoDate(txtAsOn.Text, Today)
         Dim values As New List(Of Object) From {CInt(Session("CompanyNo")), asOn.AddMonths(-CInt(drpMonths.SelectedValue)), asOn, "%" & txtSearch.Text.Trim() & "%"}
         Dim sql = "with p as (select v.partyid, vi.itemid, count(distinct v.field02)::int as n, min(v.field02) as first, max(v.field02) as last " &

@@ -4,58 +4,26 @@
 ''' outstanding at its end.
 ''' </summary>
 Public Class RefPartyPerformance
-    Inherits System.Web.UI.Page
+    Inherits FilterListReport
 
     Protected WithEvents txtFromDate As TextBox
     Protected WithEvents txtToDate As TextBox
     Protected WithEvents drpGroupBy As DropDownList
-    Protected WithEvents btnShow As Button
-    Protected WithEvents btnExcel As Button
-    Protected WithEvents chkGroup As CheckBoxList
-    Protected WithEvents chkCity As CheckBoxList
-    Protected WithEvents chkArea As CheckBoxList
-    Protected WithEvents chkState As CheckBoxList
-    Protected WithEvents chkRefParty As CheckBoxList
-    Protected WithEvents pnlRefParty As Panel
-    Protected WithEvents chkSalesman As CheckBoxList
-    Protected WithEvents pnlSalesman As Panel
-    Protected WithEvents btnClearFilters As LinkButton
-    Protected WithEvents ltReport As Literal
 
-    Private ReadOnly Property Filters As PartyFilterLists
+    Protected Overrides ReadOnly Property ReportName As String
         Get
-            Return New PartyFilterLists(chkGroup, chkCity, chkArea, chkState, chkRefParty, chkSalesman)
+            Return "Performance"
         End Get
     End Property
 
-    Protected Sub Page_Load(sender As Object, e As EventArgs)
-        If IsPostBack Then Return
+    Protected Overrides Sub Prepare()
         txtFromDate.Text = CDate(Session("YearFrom")).ToString("yyyy-MM-dd")
         txtToDate.Text = CDate(Session("YearTo")).ToString("yyyy-MM-dd")
         drpGroupBy.Items.Add(New ListItem("Reference Party", "refparty"))
         drpGroupBy.Items.Add(New ListItem("Salesman", "salesman"))
-        Filters.Fill(CInt(Session("CompanyNo")), pnlRefParty, pnlSalesman)
-        ltReport.Text = Report()
     End Sub
 
-    Protected Sub btnShow_Click(sender As Object, e As EventArgs)
-        ltReport.Text = Report()
-    End Sub
-
-    Protected Sub Filter_Changed(sender As Object, e As EventArgs)
-        ltReport.Text = Report()
-    End Sub
-
-    Protected Sub btnClearFilters_Click(sender As Object, e As EventArgs)
-        Filters.Clear()
-        ltReport.Text = Report()
-    End Sub
-
-    Protected Sub btnExcel_Click(sender As Object, e As EventArgs)
-        Export.Excel(Response, Report(), "Performance")
-    End Sub
-
-    Private Function Report() As String
+    Protected Overrides Function Report() As String
         Dim byColumn = If(drpGroupBy.SelectedValue = "salesman", "a.salesman", "a.refparty")
         Dim values As New List(Of Object) From {CInt(Session("CompanyNo")), DateBoxes.IsoDate(txtFromDate.Text, CDate(Session("YearFrom"))), DateBoxes.IsoDate(txtToDate.Text, CDate(Session("YearTo")))}
         Dim sql = "select coalesce(nullif(trim(" & byColumn & "), ''), '(None)') as name, count(*) as parties, sum(s.sales) as sales, sum(s.receipts) as receipts, sum(a.opening + s.balance) as outstanding " &
