@@ -32,16 +32,6 @@ Public Class InsightsPart2Tests
         Return Today.AddDays(-daysAgo).ToString("dd/MM/yyyy")
     End Function
 
-    ''' <summary>The report's rows by their first cell that is text, cells as text.</summary>
-    Private Shared Function Rows(page As Page) As Dictionary(Of String, String())
-        Dim result As New Dictionary(Of String, String())
-        For Each row As Match In Regex.Matches(page.Html, "<tr><td>(.*?)</td></tr>", RegexOptions.Singleline)
-            Dim cells = Regex.Split(row.Groups(1).Value, "</td><td>").Select(Function(c) WebUtility.HtmlDecode(Regex.Replace(c, "<[^>]+>", "")).Trim()).ToArray()
-            result(cells.First(Function(c) c <> "")) = cells
-        Next
-        Return result
-    End Function
-
     ''' <summary>The row with a cell that starts so.</summary>
     Private Shared Function Row(page As Page, start As String) As String()
         Return Rows(page).Values.First(Function(r) r.Any(Function(c) c.StartsWith(start)))

@@ -21,16 +21,6 @@ Public Class InsightsTests
         Return Today.AddDays(-daysAgo).ToString("yyyy-MM-dd")
     End Function
 
-    ''' <summary>The report's rows by their first cell that is text (the party or group), cells as text.</summary>
-    Private Shared Function Rows(page As Page) As Dictionary(Of String, String())
-        Dim result As New Dictionary(Of String, String())
-        For Each row As Match In Regex.Matches(page.Html, "<tr><td>(.*?)</td></tr>", RegexOptions.Singleline)
-            Dim cells = Regex.Split(row.Groups(1).Value, "</td><td>").Select(Function(c) WebUtility.HtmlDecode(Regex.Replace(c, "<[^>]+>", "")).Trim()).ToArray()
-            result(cells.First(Function(c) c <> "")) = cells
-        Next
-        Return result
-    End Function
-
     Private Function Show(pageName As String, Optional boxes As Dictionary(Of String, String) = Nothing) As (Browser As Browser, Page As Page)
         Dim browser = OpenCompany(companyNo)
         Return (browser, browser.Post(browser.Get(pageName), boxes, "btnShow"))

@@ -132,6 +132,16 @@ Public Module Site
         Return browser
     End Function
 
+    ''' <summary>The report's rows by their first cell that is text (the party or group), cells as text.</summary>
+    Public Function Rows(page As Page) As Dictionary(Of String, String())
+        Dim result As New Dictionary(Of String, String())
+        For Each row As Match In Regex.Matches(page.Html, "<tr><td>(.*?)</td></tr>", RegexOptions.Singleline)
+            Dim cells = Regex.Split(row.Groups(1).Value, "</td><td>").Select(Function(c) WebUtility.HtmlDecode(Regex.Replace(c, "<[^>]+>", "")).Trim()).ToArray()
+            result(cells.First(Function(c) c <> "")) = cells
+        Next
+        Return result
+    End Function
+
     ''' <summary>A name no other test run used.</summary>
     Public Function Unique(prefix As String) As String
         Return prefix & Guid.NewGuid().ToString("N").Substring(0, 8)
