@@ -48,7 +48,6 @@ Public Class Dashboard
     Private yearFrom, yearTo As Date
 
     Protected Sub Page_Load(sender As Object, e As EventArgs)
-        If Session("CompanyNo") Is Nothing Then Return
         companyNo = CInt(Session("CompanyNo")) : yearFrom = CDate(Session("YearFrom")) : yearTo = CDate(Session("YearTo"))
         Dim company = DashboardBooks.Settings(companyNo)
         Dim receivable = DashboardBooks.Balances(companyNo, "DEBTORS", yearFrom, yearTo)
