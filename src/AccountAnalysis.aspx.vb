@@ -26,7 +26,7 @@ Public Class AccountAnalysis
             "sum(t.debit) as debit, sum(t.credit) as credit from accounts a left join acgroups g on g.field01 = a.groupid " &
             "cross join lateral (select coalesce(sum(v.field06) filter (where v.field98 in ('Sales', 'Payment', 'Debit Note') and v.field02 >= @p1), 0) as debit, " &
             "  coalesce(sum(v.field06) filter (where v.field98 in ('Receipt', 'Purchase', 'Credit Note') and v.field02 >= @p1), 0) as credit, " &
-            "  coalesce(sum(case when v.field98 in ('Sales', 'Payment', 'Debit Note') then v.field06 else -v.field06 end) filter (where v.field02 < @p1), 0) as before " &
+            "  coalesce(sum(" & PartyLedger.SignedSql(True, True) & ") filter (where v.field02 < @p1), 0) as before " &
             "  from vouchers v where v.partyid = a.field01 and v.field02 <= @p2) t " &
             "where a.companyno = @p0 group by 1 order by 1", Session("CompanyNo"), Session("YearFrom"), Session("YearTo"))
         Dim rows As New List(Of String())

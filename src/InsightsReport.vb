@@ -17,7 +17,7 @@ Public MustInherit Class InsightsReport
     Protected WithEvents ltReport As Literal
 
     ''' <summary>Debit-positive amount of the voucher aliased v (schema.sql's convention).</summary>
-    Protected Const Signed As String = "case when v.field98 in ('Sales', 'Payment', 'Debit Note') then v.field06 else -v.field06 end"
+    Protected Shared ReadOnly Signed As String = PartyLedger.SignedSql(True, True)
 
     ''' <summary>The report's HTML for the boxes as they are posted (texts from the books encoded).</summary>
     Protected MustOverride Function BuildReport() As String

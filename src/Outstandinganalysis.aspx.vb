@@ -89,8 +89,8 @@ Public Class Outstandinganalysis
 
     Protected Overrides Function ReportHtml(forExport As Boolean) As String
         Dim columns = Applied(chkcolomnlist)
-        Dim before = Db.Table("select partyid, sum(case when field98 in ('Sales', 'Payment', 'Debit Note') then field06 else -field06 end) as amount from vouchers " &
-                              "where companyno = @p0 and field02 < @p1 group by partyid", CompanyNo, FromDate).Rows.Cast(Of DataRow)().ToDictionary(Function(r) CInt(r("partyid")), Function(r) CDec(r("amount")))
+        Dim before = Db.Table("select v.partyid, sum(" & PartyLedger.SignedSql(True, True) & ") as amount from vouchers v " &
+                              "where v.companyno = @p0 and v.field02 < @p1 group by v.partyid", CompanyNo, FromDate).Rows.Cast(Of DataRow)().ToDictionary(Function(r) CInt(r("partyid")), Function(r) CDec(r("amount")))
         Dim sb As New Text.StringBuilder("<table id=""tbloutstanding"" border=""1"" cellpadding=""2""><tr><th>Party</th>" & String.Concat(columns.Select(Function(c) "<th>" & c & "</th>")) &
                                          "<th>Bill Amount</th><th>Received</th><th>Pending</th>" & If(forExport, "", "<th></th><th></th>") & "</tr>")
         Dim totals(2) As Decimal

@@ -174,7 +174,7 @@ Public Class MasterPage
     ''' amount (the figure the Previous Year Amount page shows and the analysis pages read).
     ''' </summary>
     Protected Sub btnupdatebal_Click(sender As Object, e As EventArgs)
-        Db.Execute("update accounts a set prevyearamt = a.opening + coalesce((select sum(case when v.field98 in ('Sales', 'Payment', 'Debit Note') then v.field06 else -v.field06 end) " &
+        Db.Execute("update accounts a set prevyearamt = a.opening + coalesce((select sum(" & PartyLedger.SignedSql(True, True) & ") " &
                    "from vouchers v where v.partyid = a.field01 and v.field02 < @p1), 0) where a.companyno = @p0", CInt(Session("CompanyNo")), CDate(Session("YearFrom")))
         Ui.Alert(Page, "Previous year balances updated.")
     End Sub
