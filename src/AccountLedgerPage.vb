@@ -68,6 +68,7 @@ Public MustInherit Class AccountLedgerPage
             Template.DataBind()
         End If
         ListLiteral.Text = ListHtml(False)
+        btnPreview.Enabled = True ' the lost script enabled it; the server reads the ticks
         Dim party = Db.Table("select accountname, refparty from accounts where field01 = @p0 and companyno = @p1", CInt(If(Opened, "0")), CompanyNo)
         If party.Rows.Count = 0 Then Opened = Nothing
         lblpartyname.Text = If(Opened Is Nothing, "", HttpUtility.HtmlEncode(party.Rows(0)("accountname")))

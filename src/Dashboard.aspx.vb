@@ -65,7 +65,9 @@ Public Class Dashboard
         If ltPromisePanel IsNot Nothing Then ltPromisePanel.Text = Promises()
         If ltMonthData IsNot Nothing Then ltMonthData.Text = Months()
         ' The lost script enabled these once rows were ticked; the server reads the ticks instead.
-        btnPreview.Enabled = True : btnwhatsapp.Enabled = True
+        For Each control As WebControl In {btnPreview, btnwhatsapp, chkdetail, chkpdetail, chkexp, chkviewsummary}
+            control.Enabled = True
+        Next
         If Not IsPostBack Then
             drpselectformate.DataSource = WhatsApp.Templates(companyNo, "RA")
             drpselectformate.DataTextField = "name" : drpselectformate.DataValueField = "id"
@@ -164,7 +166,8 @@ Public Class Dashboard
         For Each party In parties
             Dim partyId = party.Key
             sent += WhatsApp.SendToParty(companyNo, partyId, party.Value("PartyName"), drpmobile.SelectedValue, WhatsApp.Preview(CInt(drpselectformate.SelectedValue), party.Value), failures,
-                party.Value("PartyName") & " Ledger.pdf", Function() If(chkledger.Checked, PartyLedger.Pdf(companyNo, partyId, yearFrom, yearTo, drppageoriantation IsNot Nothing AndAlso drppageoriantation.SelectedValue = "landscape"), Nothing))
+                party.Value("PartyName") & " Ledger.pdf", Function() If(chkledger.Checked, PartyLedger.Pdf(companyNo, partyId, yearFrom, yearTo, drppageoriantation IsNot Nothing AndAlso drppageoriantation.SelectedValue = "landscape",
+                                                          chkdetail.Checked, chkpdetail.Checked, chkexp.Checked, chkviewsummary.Checked), Nothing))
         Next
         ltwpopup.Text = HttpUtility.HtmlEncode(sent & " message(s) sent. " & String.Join(" ", failures))
     End Sub

@@ -1,6 +1,6 @@
 ''' <summary>
 ''' The party filter lists of the Receivable family, Outstanding Analysis (new and old) and Inactive Party:
-''' filled from the parties of a group nature ("": every group; PartyReportPage.Fill keeps the ticks and encodes the names);
+''' filled from the parties of a group nature ("": every group; PartyReportPage.Fill keeps the ticks, encodes the names and posts each value as its Ui.PostKey);
 ''' a page keeps the values applied by a list's Ok and keeps a party whose value is among them.
 ''' </summary>
 Public Module FilterLists
@@ -26,6 +26,6 @@ Public Module FilterLists
 
     ''' <summary>Whether a party's value passes the applied values: none or all of the list's items keep every party.</summary>
     Public Function Keeps(applied As String(), list As CheckBoxList, value As Object) As Boolean
-        Return applied Is Nothing OrElse applied.Length = 0 OrElse applied.Length = list.Items.Count OrElse applied.Contains(Convert.ToString(value))
+        Return applied Is Nothing OrElse applied.Length = 0 OrElse applied.Length = list.Items.Count OrElse applied.Contains(Ui.PostKey(value))
     End Function
 End Module

@@ -35,9 +35,9 @@ Public MustInherit Class InsightsWhatsAppReport
         btnwhatsapp.Enabled = True
     End Sub
 
-    ''' <summary>The ticked parties: the posted checkboxes, else those kept from the last Preview or Send.</summary>
+    ''' <summary>The ticked parties: the posted checkboxes.</summary>
     Protected Function Selected() As List(Of Integer)
-        Dim ticked = If(Request.Form.GetValues("chkParty"), hdnSelectedIds.Value.Split({","c}, StringSplitOptions.RemoveEmptyEntries))
+        Dim ticked = If(Request.Form.GetValues("chkParty"), New String() {})
         Return ticked.Select(Function(id) CInt(id)).ToList()
     End Function
 
@@ -48,7 +48,7 @@ Public MustInherit Class InsightsWhatsAppReport
 
     Protected Sub btnPreview_Click(sender As Object, e As EventArgs)
         Dim filled = Messages()
-        If filled IsNot Nothing Then ltrPreview.Text = String.Join("", filled.Select(Function(m) "<p><b>" & Enc(m.Key) & "</b><br />" & Enc(m.Value) & "</p>"))
+        If filled IsNot Nothing Then ltrPreview.Text = String.Join("", filled.Values.Select(Function(m) "<p><b>" & Enc(m.Key) & "</b><br />" & Enc(m.Value) & "</p>"))
     End Sub
 
     Protected Sub btnwhatsapp_Click(sender As Object, e As EventArgs)
@@ -71,7 +71,6 @@ Public MustInherit Class InsightsWhatsAppReport
     ''' </summary>
     Private Function Messages() As Dictionary(Of Integer, KeyValuePair(Of String, String))
         Dim ids = Selected()
-        hdnSelectedIds.Value = String.Join(",", ids)
         ShowReport()
         If ids.Count = 0 Then
             ltrPreview.Text = "Please select at least one party."

@@ -79,13 +79,13 @@ Public MustInherit Class LedgerBase
     ''' <summary>Opens the row whose key the list's link posted (__EVENTARGUMENT), else the one in the hidden field.</summary>
     Protected Sub Open(Optional hidden As HiddenField = Nothing)
         Dim key = Request.Form("__EVENTARGUMENT")
-        If String.IsNullOrEmpty(key) AndAlso hidden IsNot Nothing Then key = hidden.Value
+        If String.IsNullOrEmpty(key) AndAlso hidden IsNot Nothing Then key = hidden.Value Else key = Ui.FromPostKey(If(key, ""))
         Opened = If(key = "", Nothing, key)
     End Sub
 
-    ''' <summary>A link that posts the row's key back as the (hidden) open button's event argument.</summary>
+    ''' <summary>A link that posts the row's key (as Ui.PostKey) back as the (hidden) open button's event argument.</summary>
     Protected Function RowLink(button As Control, key As String, text As Object) As String
-        Return "<a href=""javascript:" & HttpUtility.HtmlAttributeEncode(ClientScript.GetPostBackEventReference(button, key)) & """>" & HttpUtility.HtmlEncode(text) & "</a>"
+        Return "<a href=""javascript:" & HttpUtility.HtmlAttributeEncode(ClientScript.GetPostBackEventReference(button, Ui.PostKey(key))) & """>" & HttpUtility.HtmlEncode(text) & "</a>"
     End Function
 
     Protected Shared Function Money(value As Object) As String
@@ -104,8 +104,7 @@ Public MustInherit Class LedgerBase
 
     ''' <summary>Whether a value passes the list's filter: nothing or every item applied keeps every value.</summary>
     Protected Function Keeps(list As CheckBoxList, value As Object) As Boolean
-        Dim values = Applied(list)
-        Return values.Length = 0 OrElse values.Length = list.Items.Count OrElse values.Contains(Convert.ToString(value))
+        Return FilterLists.Keeps(Applied(list), list, value)
     End Function
 
     Protected Sub btnCloseLedger_Click(sender As Object, e As EventArgs)

@@ -179,4 +179,13 @@ Public Class NewLedger
     ' The view options post back on change; the ledger is built again in OnPreRender.
     Protected Sub ViewOption_Changed(sender As Object, e As EventArgs)
     End Sub
+
+    ''' <summary>
+    ''' The compiled page opens a script element right before the resource slice at 99333, and its end was in the
+    ''' lost string resource: it is ended there, so that the controls after it (the master's About Update) stay controls.
+    ''' </summary>
+    Protected Shadows Sub WriteUTF8ResourceString(output As HtmlTextWriter, offset As Integer, size As Integer, fAsciiOnly As Boolean)
+        If offset = 99333 Then output.Write("</script>")
+        MyBase.WriteUTF8ResourceString(output, offset, size, fAsciiOnly)
+    End Sub
 End Class

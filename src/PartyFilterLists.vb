@@ -23,6 +23,7 @@ Public Class PartyFilterLists
             list.DataBind()
             For Each item As ListItem In list.Items
                 item.Text = HttpUtility.HtmlEncode(item.Text) ' a CheckBoxList writes its labels as they are
+                item.Value = Ui.PostKey(item.Value) ' and posts its values back, where a name may be refused
             Next
         Next
         refPartyPanel.Visible = lists(4).Items.Count > 0
@@ -33,7 +34,7 @@ Public Class PartyFilterLists
     Public Function Condition(values As List(Of Object), Optional accountAlias As String = "a") As String
         Dim sql = ""
         For i = 0 To lists.Length - 1
-            Dim chosen = lists(i).Items.Cast(Of ListItem)().Where(Function(item) item.Selected).Select(Function(item) item.Value).ToArray()
+            Dim chosen = lists(i).Items.Cast(Of ListItem)().Where(Function(item) item.Selected).Select(Function(item) Ui.FromPostKey(item.Value)).ToArray()
             If chosen.Length = 0 Then Continue For
             sql &= " and " & Columns(i).Replace("a.", accountAlias & ".") & " = any(@p" & values.Count & ")"
             values.Add(chosen)

@@ -67,6 +67,7 @@ Public MustInherit Class PartyFilterPage
     Protected Sub chkgroup_DataBound(sender As Object, e As EventArgs)
         For Each item As ListItem In chkgroup.Items
             item.Text = HttpUtility.HtmlEncode(item.Text)
+            item.Value = Ui.PostKey(item.Value)
             item.Selected = Applied(chkgroup).Contains(item.Value)
         Next
     End Sub

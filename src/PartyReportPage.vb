@@ -159,7 +159,7 @@ Public MustInherit Class PartyReportPage
         Dim ticked = list.Items.Cast(Of ListItem)().Where(Function(i) i.Selected).Select(Function(i) i.Value).ToList()
         list.Items.Clear()
         For Each row As DataRow In rows.Rows
-            Dim value = Convert.ToString(row(1))
+            Dim value = Ui.PostKey(row(1))
             list.Items.Add(New ListItem(HttpUtility.HtmlEncode(row(0)), value) With {.Selected = ticked.Contains(value)})
         Next
     End Sub

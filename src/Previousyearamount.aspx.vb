@@ -23,15 +23,16 @@ Public Class Previousyearamount
         grdmaster.DataBind()
     End Sub
 
-    ''' <summary>Stores every row's amount; a blank box clears it.</summary>
+    ''' <summary>Stores every row's amount; a blank box clears it, one that isn't a number keeps it.</summary>
     Protected Sub btnsaveall_Click(sender As Object, e As EventArgs)
         Db.InTransaction(
             Sub(execute)
                 For Each row As GridViewRow In grdmaster.Rows
                     Dim amount As Decimal
                     Dim text = CType(row.FindControl("TXTBILLAMT"), TextBox).Text.Trim()
+                    If text <> "" AndAlso Not Decimal.TryParse(text, NumberStyles.Number, CultureInfo.InvariantCulture, amount) Then Continue For
                     execute("update accounts set prevyearamt = @p0 where field01 = @p1 and companyno = @p2",
-                            {If(Decimal.TryParse(text, NumberStyles.Number, CultureInfo.InvariantCulture, amount), CObj(amount), Nothing),
+                            {If(text = "", Nothing, CObj(amount)),
                              grdmaster.DataKeys(row.RowIndex).Value, Session("CompanyNo")})
                 Next
             End Sub)

@@ -25,6 +25,18 @@ Public Module Ui
     End Sub
 
     ''' <summary>
+    ''' A name from the books as a key a page can post back: nothing in it needs escaping in a script or is
+    ''' refused by request validation (an apostrophe, an angle bracket before a letter). FromPostKey gives the name back.
+    ''' </summary>
+    Public Function PostKey(value As Object) As String
+        Return HttpServerUtility.UrlTokenEncode(Text.Encoding.UTF8.GetBytes(Convert.ToString(value)))
+    End Function
+
+    Public Function FromPostKey(key As String) As String
+        Return Text.Encoding.UTF8.GetString(HttpServerUtility.UrlTokenDecode(key))
+    End Function
+
+    ''' <summary>
     ''' Under Mono, a text box in an HTML5 mode (Date, Month, Number, Color ...) renders with neither its type
     ''' nor its value: this writes both, for every such box under the control.
     ''' </summary>

@@ -66,7 +66,7 @@ Public Module WhatsApp
                          New Dictionary(Of String, Object) From {{"scope", Scope(companyNo, Convert.ToString(company("loginscope")))}, {"mobile", mobile},
                              {"message", message}, {"filename", attachmentName}, {"data", file}}, Nothing)
                 Case Else
-                    Db.Execute("insert into wa_outbox (companyno, mobile, message, attachment) values (@p0, @p1, @p2, @p3)", companyNo, mobile, message, attachmentName)
+                    Db.Execute("insert into wa_outbox (companyno, mobile, message, attachment, attachmentdata) values (@p0, @p1, @p2, @p3, @p4)", companyNo, mobile, message, attachmentName, attachment)
             End Select
             Return Nothing
         Catch ex As WebException

@@ -107,4 +107,13 @@ Public Class companysetup
             End Sub)
         Ui.Alert(Me, "Settings saved.")
     End Sub
+
+    ''' <summary>
+    ''' The compiled page opens a script element right before the resource slice at 658275, and its end was in the
+    ''' lost string resource: it is ended there, so that Save Setting and the colour boxes after it stay controls.
+    ''' </summary>
+    Protected Shadows Sub WriteUTF8ResourceString(output As HtmlTextWriter, offset As Integer, size As Integer, fAsciiOnly As Boolean)
+        If offset = 658275 Then output.Write("</script>")
+        MyBase.WriteUTF8ResourceString(output, offset, size, fAsciiOnly)
+    End Sub
 End Class

@@ -67,8 +67,8 @@ Public Class BuyingPatternTests
         page = t.Browser.Post(page, New Dictionary(Of String, String) From {{"txtSearch", "rice"}}, "btnShow")
         Assert.NotNull(Row(page, "Stopped Rice"))
         Assert.Null(Row(page, "Due Oil"))
-        Dim pune = Regex.Match(page.Html, "name=""([^""]*chkCity\$\d+)"" value=""Pune""").Groups(1).Value
-        page = t.Browser.Post(page, New Dictionary(Of String, String) From {{"txtSearch", ""}, {pune, "Pune"}}, "btnShow")
+        Dim pune = page.Box("Pune")
+        page = t.Browser.Post(page, New Dictionary(Of String, String) From {{"txtSearch", ""}, {pune.Key, pune.Value}}, "btnShow")
         Assert.NotNull(Row(page, "Pune Sugar"))
         Assert.Null(Row(page, "Due Oil"))
         page = t.Browser.Post(page, eventTarget:="btnClearFilters")

@@ -82,14 +82,17 @@ Public Class DashboardTests
         Dim companyNo = Books()
         Sql("insert into wtemplates (companyno, pagecode, name, message) values (@p0, 'RA', 'Due', 'Dear {PartyName}, {Amount} is due ({Days} days).')", companyNo)
         Voucher(companyNo, Party(companyNo, "DEBTORS", "Mehta", mobile:="9800000001"), "Sales", 10, 150)
+        Dim item = Sql("insert into items (companyno, itemname) values (@p0, 'Blue Widget') returning field01", companyNo)
+        Sql("insert into voucher_items (voucherid, itemid, qty, rate, amount) select max(field01), @p1, 3, 50, 150 from vouchers where companyno = @p0", companyNo, item)
         Dim browser = OpenCompany(companyNo)
         Dim page = browser.Get("Dashboard.aspx")
         Dim preview = browser.Post(page, New Dictionary(Of String, String) From {{"agerow", "R0"}}, "btnPreview")
         Assert.Contains("Dear Mehta, 150.00 is due (0-30 days).", preview.Plain)
-        Dim sent = browser.Post(page, New Dictionary(Of String, String) From {{"agerow", "R0"}, {"chkledger", "on"}, {"drppageoriantation", "landscape"}}, "btnwhatsapp")
+        Dim sent = browser.Post(page, New Dictionary(Of String, String) From {{"agerow", "R0"}, {"chkledger", "on"}, {"chkpdetail", "on"}, {"drppageoriantation", "landscape"}}, "btnwhatsapp")
         Assert.Contains("1 message(s) sent.", sent.Plain)
         Assert.Equal("9800000001|Dear Mehta, 150.00 is due (0-30 days).|Mehta Ledger.pdf",
                      CStr(Sql("select mobile || '|' || message || '|' || attachment from wa_outbox where companyno = @p0", companyNo)))
+        Assert.Contains("Blue Widget", PdfText(CType(Sql("select attachmentdata from wa_outbox where companyno = @p0", companyNo), Byte())))
     End Sub
 
     <Fact>

@@ -56,7 +56,8 @@ Public Class InactivePartyTests
         Assert.Null(Row(s.Page, "Dinesh"))
         Dim page = s.Browser.Post(s.Page, New Dictionary(Of String, String) From {{"txtdays", "40"}}, "btngetrecord")
         Assert.Null(Row(page, "Chetan"))
-        page = s.Browser.Post(s.Page, New Dictionary(Of String, String) From {{"ctl00$ContentPlaceHolder1$chkcity$0", "Pune"}}, "btnokcity")
+        Dim pune = s.Page.Box("Pune")
+        page = s.Browser.Post(s.Page, New Dictionary(Of String, String) From {{pune.Key, pune.Value}}, "btnokcity")
         Assert.Null(Row(page, "Asha <Traders>"))
         Assert.NotNull(Row(page, "Chetan"))
     End Sub

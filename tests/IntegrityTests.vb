@@ -77,7 +77,10 @@ Public Class PreviousYearAmountTests
             "ctl00$ContentPlaceHolder1$btnsaveall")
         Assert.Equal(1500.5D, CDec(Sql("select prevyearamt from accounts where field01 = @p0", debtor)))
         Assert.Equal(DBNull.Value, Sql("select prevyearamt from accounts where field01 = @p0", lone))
-        Assert.Contains("value=""1500.50""", browser.Get("Previousyearamount.aspx").Html)
+        page = browser.Get("Previousyearamount.aspx")
+        Assert.Contains("value=""1500.50""", page.Html)
+        browser.Post(page, New Dictionary(Of String, String) From {{IntegrityTests.RowField(page, "grdmaster", 0, "TXTBILLAMT"), "9x9"}}, "ctl00$ContentPlaceHolder1$btnsaveall")
+        Assert.Equal(1500.5D, CDec(Sql("select prevyearamt from accounts where field01 = @p0", debtor)))
     End Sub
 End Class
 

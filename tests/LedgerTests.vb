@@ -3,16 +3,16 @@ Imports System.Text.RegularExpressions
 Imports Xunit
 
 Public Class LedgerTests
-    ' Asha (Surat, ref. Ravi): opening 500 (50 freight), S0 300 (30 freight) the year before, S1 1000 (100 freight),
-    ' R1 600 (60 freight). Bharat (Pune, ref. Ravi): S2 700. Chetan (Pune, ref. Kiran): P1 400.
+    ' Asha (Surat <West>, ref. D'Souza): opening 500 (50 freight), S0 300 (30 freight) the year before, S1 1000 (100 freight),
+    ' R1 600 (60 freight). Bharat (Pune, ref. D'Souza): S2 700. Chetan (Pune, ref. Kiran): P1 400.
     Private ReadOnly companyNo As Integer = NewCompany()
     Private ReadOnly yearFrom As New Date(If(Today.Month >= 4, Today.Year, Today.Year - 1), 4, 1)
     Private ReadOnly asha, bharat As Integer
 
     Public Sub New()
         Dim group = Sql("insert into acgroups (companyno, field02, nature) values (@p0, 'Debtors', 'DEBTORS') returning field01", companyNo)
-        asha = Party(group, "Asha <Traders>", "Surat", "Ravi", 500, 50)
-        bharat = Party(group, "Bharat", "Pune", "Ravi", 0, 0)
+        asha = Party(group, "Asha <Traders>", "Surat <West>", "D'Souza", 500, 50)
+        bharat = Party(group, "Bharat", "Pune", "D'Souza", 0, 0)
         Dim chetan = Party(group, "Chetan", "Pune", "Kiran", 0, 0)
         Voucher("Sales", -30, "S0", asha, 300, 30)
         Voucher("Sales", 1, "S1", asha, 1000, 100)
@@ -49,9 +49,10 @@ Public Class LedgerTests
     <Fact>
     Public Sub OpenedLedgerShowsOpeningEachVoucherWithRunningBalanceAndClosing()
         Dim o = Open("NewLedger.aspx")
-        Dim page = o.Browser.Post(o.Page, New Dictionary(Of String, String) From {{"rblAmountView", "both"}}, eventTarget:="btnOpenLedger", eventArgument:=asha.ToString())
+        Dim link = o.Page.Link("Asha <Traders>")
+        Dim page = o.Browser.Post(o.Page, New Dictionary(Of String, String) From {{"rblAmountView", "both"}}, eventTarget:=link.Target, eventArgument:=link.Argument)
         Assert.Equal("Asha <Traders>", page.Text("lblPartyName"))
-        Assert.Equal("Ravi", page.Text("lblRefParty"))
+        Assert.Equal("D'Souza", page.Text("lblRefParty"))
         Assert.Equal(yearFrom.ToString("dd/MM/yyyy") & "|Opening||||800.00 Dr", Row(page, "<h3>Ledger", "Opening"))
         Assert.EndsWith("|Sales|S1|1000.00||1800.00 Dr", Row(page, "<h3>Ledger", "S1"))
         Assert.EndsWith("|Receipt|R1||600.00|1200.00 Dr", Row(page, "<h3>Ledger", "R1"))
@@ -65,7 +66,8 @@ Public Class LedgerTests
     <Fact>
     Public Sub BillOnlyAndFreightOnlyViewsTakeTheirPartsOfEachAmount()
         Dim o = Open("NewLedger.aspx")
-        Dim page = o.Browser.Post(o.Page, eventTarget:="btnOpenLedger", eventArgument:=asha.ToString())
+        Dim link = o.Page.Link("Asha <Traders>")
+        Dim page = o.Browser.Post(o.Page, eventTarget:=link.Target, eventArgument:=link.Argument)
         Assert.EndsWith("|Sales|S1|900.00||1620.00 Dr", Row(page, "<h3>Ledger", "S1"))
         Assert.EndsWith("|Closing||||1080.00 Dr", Row(page, "<h3>Ledger", "Closing"))
         page = o.Browser.Post(page, New Dictionary(Of String, String) From {{"rblAmountView", "freight"}}, eventTarget:="rblAmountView")
@@ -80,13 +82,15 @@ Public Class LedgerTests
     <Fact>
     Public Sub FiltersNarrowTheListAndClearFiltersBringsItBack()
         Dim o = Open("NewLedger.aspx")
-        Dim page = o.Browser.Post(o.Page, New Dictionary(Of String, String) From {{"ctl00$ContentPlaceHolder1$chkcity$0", "Pune"}}, "btnApplyCity")
+        Dim pune = o.Page.Box("Pune")
+        Dim page = o.Browser.Post(o.Page, New Dictionary(Of String, String) From {{pune.Key, pune.Value}}, "btnApplyCity")
         Assert.Null(Row(page, "tblledger", "Asha <Traders>"))
         Assert.Equal("|Total|0.00|300.00", Row(page, "tblledger", "Total"))
         page = o.Browser.Post(page, eventTarget:="btnClearFilters")
         Assert.NotNull(Row(page, "tblledger", "Asha <Traders>"))
         Dim old = Open("LEDGER.aspx")
-        page = old.Browser.Post(old.Page, New Dictionary(Of String, String) From {{"ctl00$ContentPlaceHolder1$chkcity$1", "Surat"}}, "btnokcity")
+        Dim surat = old.Page.Box("Surat <West>")
+        page = old.Browser.Post(old.Page, New Dictionary(Of String, String) From {{surat.Key, surat.Value}}, "btnokcity")
         Assert.Equal("|Total|720.00|1080.00", Row(page, "tblledger", "Total"))
         Sql("insert into accounts (companyno, accountname, groupid, city) select companyno, 'Dev', groupid, 'Agra' from accounts where field01 = @p0", bharat)
         Assert.Contains(">Agra</label>", o.Browser.Post(o.Page, button:="btnRefresh").Html)
@@ -105,10 +109,11 @@ Public Class LedgerTests
     Public Sub GroupLedgerListsReferencePartiesAndShowsTheirCombinedLedger()
         Dim o = Open("GroupLedger.aspx")
         Dim page = o.Browser.Post(o.Page, New Dictionary(Of String, String) From {{"drpgroupledger", "Refparty"}}, eventTarget:="drpgroupledger")
-        Assert.Equal("Ravi|2|800.00|1900.00", Row(page, "tblgroupledger", "Ravi"))
+        Assert.Equal("D'Souza|2|800.00|1900.00", Row(page, "tblgroupledger", "D'Souza"))
         Assert.Equal("Kiran|1|0.00|-400.00", Row(page, "tblgroupledger", "Kiran"))
-        page = o.Browser.Post(page, eventTarget:="showledger", eventArgument:="Ravi")
-        Assert.Equal("Ravi", page.Text("lblpartyname"))
+        Dim link = page.Link("D'Souza")
+        page = o.Browser.Post(page, eventTarget:=link.Target, eventArgument:=link.Argument)
+        Assert.Equal("D'Souza", page.Text("lblpartyname"))
         Assert.EndsWith("|Sales|S2|Bharat|700.00||1900.00 Dr", Row(page, "<h3>Ledger", "S2"))
         Assert.EndsWith("|Closing|||||1900.00 Dr", Row(page, "<h3>Ledger", "Closing"))
         page = o.Browser.Post(page, New Dictionary(Of String, String) From {{"chkviewsummary", "on"}}, eventTarget:="chkviewsummary")

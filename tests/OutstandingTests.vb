@@ -81,7 +81,8 @@ Public Class OutstandingTests
     Public Sub FilterOkNarrowsTheReportAndClearFiltersShowsAll()
         Dim o = OpenNew()
         Dim ok = Regex.Match(o.Page.Html, "<input type=""submit"" name=""([^""]+)"" value=""Ok""").Groups(1).Value
-        Dim page = o.Browser.Post(o.Page, New Dictionary(Of String, String) From {{"ctl00$ContentPlaceHolder1$chkCity$1", "Surat"}}, ok)
+        Dim surat = o.Page.Box("Surat")
+        Dim page = o.Browser.Post(o.Page, New Dictionary(Of String, String) From {{surat.Key, surat.Value}}, ok)
         Assert.NotNull(Row(page, "Asha <Traders>"))
         Assert.Null(Row(page, "Bharat"))
         page = o.Browser.Post(page, eventTarget:="btnClearFilters")

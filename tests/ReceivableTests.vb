@@ -102,7 +102,8 @@ Public Class ReceivableTests
     <Fact>
     Public Sub CityOkNarrowsTheReportToTheTickedCities()
         Dim o = Open()
-        Dim page = o.Browser.Post(o.Page, New Dictionary(Of String, String) From {{"ctl00$ContentPlaceHolder1$chkcity$0", "Pune"}}, "btnokcity")
+        Dim pune = o.Page.Box("Pune")
+        Dim page = o.Browser.Post(o.Page, New Dictionary(Of String, String) From {{pune.Key, pune.Value}}, "btnokcity")
         Assert.NotNull(Row(page, "Bharat Stores"))
         Assert.Null(Row(page, "Asha <Traders>"))
         Assert.Equal("600.00|100.00|700.00", Row(page, "Total"))

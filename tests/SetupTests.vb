@@ -1,5 +1,6 @@
 Imports System.Net.Http
 Imports System.Xml.Linq
+Imports System.Text.RegularExpressions
 Imports Xunit
 
 ''' <summary>Company Setup, WhatsApp Template and Link WhatsApp (issue 5).</summary>
@@ -27,6 +28,17 @@ Public Class SetupTests
         Assert.Matches("(?s)Qty.*Bill No", page.Plain)
         Assert.Equal("1|150|false", CStr(Sql("select seq || '|' || width || '|' || show from salesbill_columns where companyno = @p0 and col = 'qty'", companyNo)))
         Assert.Equal("#ff0000", CStr(Sql("select billcolor from company where field01 = @p0", companyNo)))
+    End Sub
+
+    <Fact>
+    Public Sub NoPageHidesAControlInsideAScriptElement()
+        Dim browser = OpenCompany(NewCompany())
+        Dim menu = Regex.Matches(browser.Get("Dashboard.aspx").Html, "href=""(?:\./|/|~/)?(\w+\.aspx)""").Select(Function(m) m.Groups(1).Value)
+        For Each url In menu.Concat({"companysetup.aspx", "NewLedger.aspx", "LEDGER.aspx", "MobileCollection.aspx", "Outstandinganalysis.aspx", "oldDashboard.aspx"}).Distinct()
+            For Each script As Match In Regex.Matches(browser.Get(url).Html, "<script\b[^>]*>(.*?)</script\s*>", RegexOptions.Singleline Or RegexOptions.IgnoreCase)
+                Assert.False(Regex.IsMatch(script.Groups(1).Value, "<(input|select|textarea)\b"), url)
+            Next
+        Next
     End Sub
 
     <Fact>

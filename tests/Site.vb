@@ -31,10 +31,33 @@ Public Class Page
         Return If(m.Success, m.Groups(1).Value, id)
     End Function
 
+    ''' <summary>The event target and argument of the __doPostBack link that shows this text.</summary>
+    Public Function Link(text As String) As (Target As String, Argument As String)
+        For Each m As Match In Regex.Matches(Markup, "<a href=""javascript:__doPostBack\(([^""]*)\)"">(.*?)</a>")
+            Dim args = Regex.Matches(WebUtility.HtmlDecode(m.Groups(1).Value), "'((?:[^'\\]|\\.)*)'")
+            If WebUtility.HtmlDecode(m.Groups(2).Value) = text Then Return (args(0).Groups(1).Value, args(1).Groups(1).Value)
+        Next
+        Throw New Exception("No link " & text & " on " & Url.ToString())
+    End Function
+
+    ''' <summary>The posted name and value of the list's checkbox labelled with this text: ticking it.</summary>
+    Public Function Box(label As String) As KeyValuePair(Of String, String)
+        Dim m = Regex.Match(Markup, "<input id=""(\w+)"" type=""checkbox"" name=""([^""]+)"" value=""([^""]*)"" /><label for=""\1"">" & Regex.Escape(WebUtility.HtmlEncode(label)) & "</label>")
+        If Not m.Success Then Throw New Exception("No box " & label & " on " & Url.ToString())
+        Return New KeyValuePair(Of String, String)(m.Groups(2).Value, WebUtility.HtmlDecode(m.Groups(3).Value))
+    End Function
+
+    ''' <summary>The page as a browser parses it: a script element's content is text, not controls.</summary>
+    Public ReadOnly Property Markup As String
+        Get
+            Return Regex.Replace(Html, "<script\b[^>]*>.*?</script\s*>", "", RegexOptions.Singleline Or RegexOptions.IgnoreCase)
+        End Get
+    End Property
+
     ''' <summary>The page's visible text, tags removed.</summary>
     Public ReadOnly Property Plain As String
         Get
-            Return WebUtility.HtmlDecode(Regex.Replace(Regex.Replace(Html, "<script.*?</script>", "", RegexOptions.Singleline), "<[^>]+>", " "))
+            Return WebUtility.HtmlDecode(Regex.Replace(Markup, "<[^>]+>", " "))
         End Get
     End Property
 End Class
@@ -148,8 +171,8 @@ Public Module Site
     End Function
 
     Friend Sub ReadFields(page As Page)
-        Dim form = Regex.Match(page.Html, "<form.*?</form>", RegexOptions.Singleline)
-        Dim html = If(form.Success, form.Value, page.Html)
+        Dim form = Regex.Match(page.Markup, "<form.*?</form>", RegexOptions.Singleline)
+        Dim html = If(form.Success, form.Value, page.Markup)
         For Each input As Match In Regex.Matches(html, "<input\b[^>]*>", RegexOptions.IgnoreCase)
             Dim tag = input.Value
             Dim name = Attr(tag, "name"), type = If(Attr(tag, "type"), "text").ToLower()
@@ -171,9 +194,22 @@ Public Module Site
         Next
     End Sub
 
+    ''' <summary>The value a pressed button posts: only a button a browser has (outside scripts, enabled) can be pressed.</summary>
     Friend Function ButtonValue(page As Page, name As String) As String
-        Dim m = Regex.Match(page.Html, "<input\b[^>]*\bname=""" & Regex.Escape(name) & """[^>]*>")
-        Return If(m.Success, If(Attr(m.Value, "value"), ""), "")
+        Dim m = Regex.Match(page.Markup, "<input\b[^>]*\bname=""" & Regex.Escape(name) & """[^>]*>")
+        If Not m.Success OrElse Regex.IsMatch(m.Value, "\sdisabled=") Then Throw New Exception("No button " & name & " a browser can press on " & page.Url.ToString())
+        Return If(Attr(m.Value, "value"), "")
+    End Function
+
+    ''' <summary>The text of a PDF's content streams, inflated.</summary>
+    Public Function PdfText(pdf As Byte()) As String
+        Dim result As New Text.StringBuilder()
+        For Each m As Match In Regex.Matches(Text.Encoding.Latin1.GetString(pdf), "stream\r?\n(.*?)\r?\nendstream", RegexOptions.Singleline)
+            Using reader As New IO.StreamReader(New IO.Compression.ZLibStream(New IO.MemoryStream(Text.Encoding.Latin1.GetBytes(m.Groups(1).Value)), IO.Compression.CompressionMode.Decompress), Text.Encoding.Latin1)
+                result.Append(reader.ReadToEnd())
+            End Using
+        Next
+        Return result.ToString()
     End Function
 
     Private Function Attr(tag As String, name As String) As String

@@ -220,6 +220,7 @@ CREATE TABLE wa_outbox (
     mobile     text NOT NULL,
     message    text NOT NULL,
     attachment text,
+    attachmentdata bytea,
     created    timestamp NOT NULL DEFAULT now(),
     sent       boolean NOT NULL DEFAULT false
 );
