@@ -94,7 +94,7 @@ Public MustInherit Class LedgerBase
 
     ''' <summary>Keeps the ticked items of a list (all of them with its Select All) as the filter.</summary>
     Protected Sub Apply(list As CheckBoxList, Optional selectAll As CheckBox = Nothing)
-        ViewState("filter" & list.ID) = list.Items.Cast(Of ListItem)().Where(Function(i) i.Selected OrElse (selectAll IsNot Nothing AndAlso selectAll.Checked)).Select(Function(i) i.Value).ToArray()
+        ViewState("filter" & list.ID) = FilterLists.Ticked(list, selectAll)
     End Sub
 
     ''' <summary>The values kept by a list's Ok (empty: no filter).</summary>

@@ -166,7 +166,7 @@ Public MustInherit Class PartyReportPage
 
     ''' <summary>Keeps the ticked items of a list (all of them with its Select All) as the filter the report applies.</summary>
     Private Sub Apply(list As CheckBoxList, selectAll As CheckBox)
-        ViewState("filter" & list.ID) = list.Items.Cast(Of ListItem)().Where(Function(i) i.Selected OrElse selectAll.Checked).Select(Function(i) i.Value).ToArray()
+        ViewState("filter" & list.ID) = FilterLists.Ticked(list, selectAll)
     End Sub
 
     ''' <summary>The applied filter of a list: the values kept by its Ok (empty: no filter).</summary>
