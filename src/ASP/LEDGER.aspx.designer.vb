@@ -700,7 +700,7 @@ Public Class ledger_aspx
         ctrl.ID = "txtcol"
         ctrl.CssClass = "dropdown-textbox"
         CType(ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("Placeholder", "Select Column")
-        CType(ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("onkeyup", "filterstate()")
+        CType(ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("onkeyup", "var f=this.value.toLowerCase();document.querySelectorAll('#chkdropcol tr').forEach(function(r){r.style.display=r.textContent.toLowerCase().indexOf(f)>-1?'':'none';});")
         Return ctrl
     End Function
 
