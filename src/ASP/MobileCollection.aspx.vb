@@ -725,7 +725,7 @@ Namespace Global.ASP
             box.ID = "txtcol"
             box.CssClass = "dropdown-textbox"
             CType(box, IAttributeAccessor).SetAttribute("Placeholder", "Select Column")
-            CType(box, IAttributeAccessor).SetAttribute("onkeyup", "filterstate()")
+            CType(box, IAttributeAccessor).SetAttribute("onkeyup", "var f = this.value.toLowerCase(); document.querySelectorAll('#chkdropcol td').forEach(function (td) { td.style.display = td.textContent.toLowerCase().indexOf(f) > -1 ? '' : 'none'; });")
             Return box
         End Function
 
