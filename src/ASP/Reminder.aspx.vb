@@ -725,7 +725,7 @@ Namespace Global.ASP
             __ctrl.ID = "txtcol"
             __ctrl.CssClass = "dropdown-textbox"
             CType(__ctrl, IAttributeAccessor).SetAttribute("Placeholder", "Select Column")
-            CType(__ctrl, IAttributeAccessor).SetAttribute("onkeyup", "filterstate()")
+            CType(__ctrl, IAttributeAccessor).SetAttribute("onkeyup", "var f=this.value.toLowerCase();document.querySelectorAll('#chkdropcol table label').forEach(function(l){l.parentElement.style.display=l.textContent.toLowerCase().indexOf(f)>-1?'':'none';});")
             Return __ctrl
         End Function
 
