@@ -755,7 +755,7 @@ Public Class collection_aspx
         ctrl.ID = "txtcol"
         ctrl.CssClass = "dropdown-textbox"
         DirectCast(ctrl, IAttributeAccessor).SetAttribute("Placeholder", "Select Column")
-        DirectCast(ctrl, IAttributeAccessor).SetAttribute("onkeyup", "filterstate()")
+        DirectCast(ctrl, IAttributeAccessor).SetAttribute("onkeyup", "var f = this.value.toLowerCase(); document.querySelectorAll('#chkdropcol tr').forEach(function (r) { r.style.display = r.textContent.toLowerCase().indexOf(f) > -1 ? '' : 'none'; });")
         Return ctrl
     End Function
 
