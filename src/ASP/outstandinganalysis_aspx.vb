@@ -651,7 +651,7 @@ Namespace Global.ASP
             ctrl.ID = "txtcol"
             ctrl.CssClass = "dropdown-textbox"
             CType(ctrl, IAttributeAccessor).SetAttribute("Placeholder", "Select Column")
-            CType(ctrl, IAttributeAccessor).SetAttribute("onkeyup", "filterstate()")
+            CType(ctrl, IAttributeAccessor).SetAttribute("onkeyup", "var f=this.value.toLowerCase();document.querySelectorAll('#chkdropcol tr').forEach(function(r){r.style.display=r.textContent.toLowerCase().indexOf(f)>-1?'':'none';});")
             Return ctrl
         End Function
 
