@@ -475,7 +475,7 @@
     <div class="toolbar-group">
         <label>Column</label>
 
-        <asp:TextBox ID="txtcol" CssClass="dropdown-textbox" Placeholder="Select Column" onkeyup="filterstate()" runat="server"></asp:TextBox>
+        <asp:TextBox ID="txtcol" CssClass="dropdown-textbox" Placeholder="Select Column" onkeyup="var f = this.value.toLowerCase(); document.querySelectorAll('#chkdropcol td').forEach(function (td) { td.style.display = td.textContent.toLowerCase().indexOf(f) > -1 ? '' : 'none'; });" runat="server"></asp:TextBox>
                                         <span class="dropdown-arrow">&#9662;</span>
                                         <div id="chkdropcol" class="dropdown-contentparty">
                                             <asp:CheckBox ID="chkallcol" Text="--Select All--" runat="server" />

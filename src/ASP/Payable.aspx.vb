@@ -788,7 +788,7 @@ Namespace Global.ASP
             __ctrl.ID = "txtcol"
             __ctrl.CssClass = "dropdown-textbox"
             CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("Placeholder", "Select Column")
-            CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("onkeyup", "filterstate()")
+            CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("onkeyup", "var f=this.value.toLowerCase();document.querySelectorAll('#chkdropcol tr').forEach(function(r){r.style.display=r.textContent.toLowerCase().indexOf(f)>-1?'':'none';});")
             Return __ctrl
         End Function
 

@@ -829,9 +829,7 @@ Namespace Global.ASP
             __ctrl.ID = "txtcol"
             __ctrl.CssClass = "dropdown-textbox"
             CType(__ctrl, IAttributeAccessor).SetAttribute("Placeholder", "Select Column")
-            ' The column filter box calls filterstate on keyup, the same function as the state
-            ' box. Typing here runs that function, not a column-specific one.
-            CType(__ctrl, IAttributeAccessor).SetAttribute("onkeyup", "filterstate()")
+            CType(__ctrl, IAttributeAccessor).SetAttribute("onkeyup", "var f=this.value.toLowerCase();document.querySelectorAll('#chkdropcol tr').forEach(function(r){r.style.display=r.textContent.toLowerCase().indexOf(f)>-1?'':'none';});")
             Return __ctrl
         End Function
 

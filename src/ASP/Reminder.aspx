@@ -405,7 +405,7 @@
             </div>
             <div style="position:relative; display:inline-block;">
 
-                <asp:TextBox ID="txtcol" CssClass="dropdown-textbox" Placeholder="Select Column" onkeyup="filterstate()" runat="server"></asp:TextBox>
+                <asp:TextBox ID="txtcol" CssClass="dropdown-textbox" Placeholder="Select Column" onkeyup="var f=this.value.toLowerCase();document.querySelectorAll('#chkdropcol table label').forEach(function(l){l.parentElement.style.display=l.textContent.toLowerCase().indexOf(f)>-1?'':'none';});" runat="server"></asp:TextBox>
                 <span class="dropdown-arrow">&#9662;</span>
 
                 <div id="chkdropcol" class="dropdown-contentparty">
