@@ -1,7 +1,7 @@
 Imports System.Text.RegularExpressions
 Imports Xunit
 
-''' <summary>Vou. Cheking, Previous Year Amount and Product Opening Rate (issue 11).</summary>
+''' <summary>Vou. Cheking, Previous Year Amount and Product Opening Rate.</summary>
 Public Class IntegrityTests
     ''' <summary>The posted name of a box or button in a grid row (0 = first data row).</summary>
     Friend Shared Function RowField(page As Page, grid As String, row As Integer, id As String) As String

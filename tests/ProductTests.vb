@@ -1,7 +1,7 @@
 Imports System.Text.RegularExpressions
 Imports Xunit
 
-''' <summary>Stock, Non Moving Product, Product GP, Product Analysis and Account Analysis (issue 12).</summary>
+''' <summary>Stock, Non Moving Product, Product GP, Product Analysis and Account Analysis.</summary>
 Public Class ProductTests
     Private ReadOnly companyNo As Integer = NewCompany()
 

@@ -3,7 +3,7 @@ Imports System.Xml.Linq
 Imports System.Text.RegularExpressions
 Imports Xunit
 
-''' <summary>Company Setup, WhatsApp Template and Link WhatsApp (issue 5).</summary>
+''' <summary>Company Setup, WhatsApp Template and Link WhatsApp.</summary>
 Public Class SetupTests
     <Fact>
     Public Sub SettingsAreSavedAndShownAgain()

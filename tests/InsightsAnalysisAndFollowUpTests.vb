@@ -2,7 +2,7 @@ Imports System.Net
 Imports System.Text.RegularExpressions
 Imports Xunit
 
-Public Class InsightsPart2Tests
+Public Class InsightsAnalysisAndFollowUpTests
     Private ReadOnly companyNo As Integer = NewCompany()
     Private ReadOnly debtors As Integer = CInt(Sql("insert into acgroups (companyno, field02, nature) values (@p0, 'Debtors', 'DEBTORS') returning field01", companyNo))
 
