@@ -37,18 +37,13 @@ Public Class InsightsAnalysisAndFollowUpTests
         Return Rows(page).Values.First(Function(r) r.Any(Function(c) c.StartsWith(start)))
     End Function
 
-    Private Function Show(pageName As String, Optional boxes As Dictionary(Of String, String) = Nothing) As (Browser As Browser, Page As Page)
-        Dim browser = OpenCompany(companyNo)
-        Return (browser, browser.Post(browser.Get(pageName), boxes, "btnShow"))
-    End Function
-
     <Fact>
     Public Sub AbcAnalysisClassesPartiesByTheirCumulativeShare()
         Dim shares = {("Big", 700D, "A"), ("Mid", 200D, "B"), ("Small", 100D, "C")}
         For Each s In shares
             Voucher(Party(s.Item1 & Unique("-")), "Sales", 5, s.Item2)
         Next
-        Dim shown = Show("AbcAnalysis.aspx")
+        Dim shown = Show(companyNo, "AbcAnalysis.aspx")
         Assert.Equal({"1", "700.00", "70.00%", "70.00%", "A"}, Row(shown.Page, "Big-").Where(Function(c, i) i <> 1))
         Assert.Equal({"B", "90.00%"}, {Row(shown.Page, "Mid-")(5), Row(shown.Page, "Mid-")(4)})
         Assert.Equal("C", Row(shown.Page, "Small-")(5))
@@ -61,7 +56,7 @@ Public Class InsightsAnalysisAndFollowUpTests
         Dim tools = CInt(Sql("insert into itemgroups (companyno, field02) values (@p0, 'Tools') returning field01", companyNo))
         Dim buyer = Party(Unique("Buyer"))
         Line(buyer, "Sales", 3, Item("Hammer", tools), 6) : Line(buyer, "Sales", 3, Item("Saw", tools), 4) : Line(buyer, "Sales", 3, Item("Glue"), 90)
-        Dim shown = Show("AbcAnalysis.aspx", New Dictionary(Of String, String) From {{"drpAnalyse", "PRODUCT"}, {"drpMeasure", "QTY"}})
+        Dim shown = Show(companyNo, "AbcAnalysis.aspx", New Dictionary(Of String, String) From {{"drpAnalyse", "PRODUCT"}, {"drpMeasure", "QTY"}})
         Assert.Equal({"Glue", "Hammer", "Saw"}, Rows(shown.Page).Values.Select(Function(r) r(1)))
         Dim box = Regex.Match(shown.Page.Html, "name=""([^""]+chkPGroup\$\d+)""").Groups(1).Value
         Dim narrowed = shown.Browser.Post(shown.Page, New Dictionary(Of String, String) From {{box, CStr(tools)}}, "btnShow")
@@ -76,7 +71,7 @@ Public Class InsightsAnalysisAndFollowUpTests
         Line(buyer, "Purchase", 30, reorder, 100) : Line(buyer, "Sales", 10, reorder, 90)
         Line(buyer, "Sales", 200, dead, 1)
         Line(buyer, "Sales", 10, ok, 90) : Line(buyer, "Sales", 10, over, 10)
-        Dim shown = Show("StockAgeing.aspx")
+        Dim shown = Show(companyNo, "StockAgeing.aspx")
         Dim report = Rows(shown.Page)
         Assert.Equal({"10", "90", "Reorder"}, {report("Reorder")(2), report("Reorder")(3), report("Reorder")(7)})
         Assert.Equal({"4", "0", "0.00", "", Day(200), "Dead"}, report("Dead").Skip(2))
@@ -91,7 +86,7 @@ Public Class InsightsAnalysisAndFollowUpTests
         Dim paid = Party(Unique("Paid")), late = Party(Unique("Late"))
         [Call](paid, 20, 15, 500) : Voucher(paid, "Receipt", 13, 500)
         [Call](late, 20, 15, 300) : Voucher(late, "Receipt", 12, 300)
-        Dim shown = Show("CallConversion.aspx", New Dictionary(Of String, String) From {{"txtWindow", "7"}})
+        Dim shown = Show(companyNo, "CallConversion.aspx", New Dictionary(Of String, String) From {{"txtWindow", "7"}})
         Assert.Equal({"Asha", "2", "1", "50.00%", "800.00", "500.00"}, Rows(shown.Page)("Asha"))
         Dim byParty = shown.Browser.Post(shown.Page, New Dictionary(Of String, String) From {{"drpGroupBy", "Party"}}, eventTarget:="drpGroupBy")
         Assert.Equal({"1", "1", "100.00%"}, Row(byParty, "Paid").Skip(1).Take(3))
@@ -108,7 +103,7 @@ Public Class InsightsAnalysisAndFollowUpTests
         Dim overdue = Party(Unique("Overdue")) : Voucher(overdue, "Sales", 61, 800)
         Dim recent = Party(Unique("Recent")) : Voucher(recent, "Sales", 60, 800)
         Dim inactive = Party(Unique("Inactive")) : Voucher(inactive, "Sales", 91, 50) : Voucher(inactive, "Receipt", 91, 50)
-        Dim shown = Show("FollowUpToday.aspx", New Dictionary(Of String, String) From {{"txtInactiveDays", "90"}})
+        Dim shown = Show(companyNo, "FollowUpToday.aspx", New Dictionary(Of String, String) From {{"txtInactiveDays", "90"}})
         Dim reasons = Rows(shown.Page).Values.ToDictionary(Function(r) Regex.Replace(r(1), "[0-9a-f]{8}$", ""), Function(r) r(5))
         Assert.Equal(New Dictionary(Of String, String) From {
             {"Due", "Promise due: 300.00"}, {"Broken", "Promise broken (" & Day(2) & "): 300.00"}, {"Remind", "Call reminder: " & Day(0)},
@@ -122,7 +117,7 @@ Public Class InsightsAnalysisAndFollowUpTests
     Public Sub FollowUpTodaySendsTheFuTemplateToTheTickedParties()
         Dim overdue = Party(Unique("Overdue")) : Voucher(overdue, "Sales", 61, 800)
         Sql("insert into wtemplates (companyno, pagecode, name, message) values (@p0, 'FU', 'Follow', 'Dear {PartyName}: {Reasons}, {Amount} due on {Date}.')", companyNo)
-        Dim shown = Show("FollowUpToday.aspx", New Dictionary(Of String, String) From {{"txtInactiveDays", "90"}})
+        Dim shown = Show(companyNo, "FollowUpToday.aspx", New Dictionary(Of String, String) From {{"txtInactiveDays", "90"}})
         Dim template = CStr(Sql("select id::text from wtemplates where companyno = @p0", companyNo))
         Dim sent = shown.Browser.Post(shown.Page, New Dictionary(Of String, String) From {{"drpselectformate", template}, {"drpmobile", "1"}, {"chkParty", CStr(overdue)}}, "btnwhatsapp")
         Assert.Contains("Sent 1 message(s).", sent.Plain)

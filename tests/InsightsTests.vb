@@ -21,18 +21,13 @@ Public Class InsightsTests
         Return Today.AddDays(-daysAgo).ToString("yyyy-MM-dd")
     End Function
 
-    Private Function Show(pageName As String, Optional boxes As Dictionary(Of String, String) = Nothing) As (Browser As Browser, Page As Page)
-        Dim browser = OpenCompany(companyNo)
-        Return (browser, browser.Post(browser.Get(pageName), boxes, "btnShow"))
-    End Function
-
     <Fact>
     Public Sub PaymentBehaviourGradesTheAverageDaysToPayAgainstTheCreditDays()
         Dim inTime = Party(Unique("OnTime")), late = Party(Unique("Late")), never = Party(Unique("Never"))
         Voucher(inTime, "Sales", 100, 500) : Voucher(inTime, "Receipt", 70, 500)
         Voucher(late, "Sales", 100, 500) : Voucher(late, "Receipt", 69, 300) : Voucher(late, "Receipt", 69, 200)
         Voucher(never, "Sales", 100, 500)
-        Dim shown = Show("PaymentBehaviour.aspx", New Dictionary(Of String, String) From {{"txtFromDate", Day(120)}, {"txtToDate", Day(0)}})
+        Dim shown = Show(companyNo, "PaymentBehaviour.aspx", New Dictionary(Of String, String) From {{"txtFromDate", Day(120)}, {"txtToDate", Day(0)}})
         Dim report = Rows(shown.Page)
         Assert.Equal({"30.0", "30", "A"}, report.Values.First(Function(r) r(0).StartsWith("OnTime")).Skip(5))
         Assert.Equal({"31.0", "30", "B"}, report.Values.First(Function(r) r(0).StartsWith("Late")).Skip(5))
@@ -48,7 +43,7 @@ Public Class InsightsTests
         Voucher(b, "Sales", 40, 600) : Voucher(b, "Receipt", 35, 100) : Voucher(b, "Receipt", 10, 250)
         Voucher(a, "Receipt", 5, 250)
         Party(Unique("C"), salesman:="Mohan", opening:=500)
-        Dim report = Rows(Show("SalesmanEfficiency.aspx", New Dictionary(Of String, String) From {{"txtFromDate", Day(30)}, {"txtToDate", Day(0)}}).Page)
+        Dim report = Rows(Show(companyNo, "SalesmanEfficiency.aspx", New Dictionary(Of String, String) From {{"txtFromDate", Day(30)}, {"txtToDate", Day(0)}}).Page)
         Assert.Equal({"Ravi", "2", "1,500.00", "500.00", "33.33%"}, report("Ravi"))
         Assert.Equal({"Mohan", "1", "500.00", "0.00", "0.00%"}, report("Mohan"))
         Assert.Equal({"Total", "3", "2,000.00", "500.00", "25.00%"}, report("Total"))
@@ -62,7 +57,7 @@ Public Class InsightsTests
         Voucher(medium, "Sales", 60, 400) : Voucher(medium, "Sales", 30, 200)
         Dim quiet = Party(Unique("Quiet"))
         Voucher(quiet, "Sales", 90, 1000)
-        Dim shown = Show("CreditRisk.aspx")
+        Dim shown = Show(companyNo, "CreditRisk.aspx")
         Dim report = Rows(shown.Page)
         Assert.Equal({"1,300.00", "1,000.00", "800.00"}, report.Values.First(Function(r) r(1).StartsWith("High")).Skip(3).Take(3))
         Assert.Equal("High", report.Values.First(Function(r) r(1).StartsWith("High"))(7))
@@ -80,7 +75,7 @@ Public Class InsightsTests
         Dim high = Party(Unique("High"), creditLimit:=1000)
         Voucher(high, "Sales", 61, 800) : Voucher(high, "Sales", 5, 500)
         Sql("insert into wtemplates (companyno, pagecode, name, message) values (@p0, 'CR', 'Risk', 'Dear {PartyName}, {Amount} due, {OverdueAmount} overdue ({Risk}).')", companyNo)
-        Dim shown = Show("CreditRisk.aspx")
+        Dim shown = Show(companyNo, "CreditRisk.aspx")
         Dim template = CStr(Sql("select id::text from wtemplates where companyno = @p0", companyNo))
         Dim untickedPreview = shown.Browser.Post(shown.Page, New Dictionary(Of String, String) From {{"drpselectformate", template}}, "btnPreview")
         Assert.Contains("Please select at least one party.", untickedPreview.Plain)
@@ -105,7 +100,7 @@ Public Class InsightsTests
             If c.Item2 > 0 Then sale(id, month.AddMonths(-1), c.Item2)
             If c.Item3 > 0 Then sale(id, month, c.Item3)
         Next
-        Dim shown = Show("PartyGrowth.aspx", New Dictionary(Of String, String) From {{"txtMonth", month.ToString("yyyy-MM")}})
+        Dim shown = Show(companyNo, "PartyGrowth.aspx", New Dictionary(Of String, String) From {{"txtMonth", month.ToString("yyyy-MM")}})
         Dim report = Rows(shown.Page)
         For Each c In classes
             Assert.Equal(c.Item1, report.Values.First(Function(r) r(0).StartsWith(c.Item1 & "-"))(5))
@@ -122,7 +117,7 @@ Public Class InsightsTests
         Dim p1 = Party(Unique("P1")), p2 = Party(Unique("P2")), p3 = Party(Unique("P3"))
         line(p1, y, 91) : line(p1, z, 90)
         line(p2, x, 10) : line(p2, w, 10) : line(p3, x, 10)
-        Dim shown = Show("CrossSell.aspx", New Dictionary(Of String, String) From {{"txtMinPeer", "50"}, {"drpShow", "ANY"}})
+        Dim shown = Show(companyNo, "CrossSell.aspx", New Dictionary(Of String, String) From {{"txtMinPeer", "50"}, {"drpShow", "ANY"}})
         Dim row = Rows(shown.Page).Values.First(Function(r) r(0).StartsWith("P1"))
         Assert.Equal({"Xylo (100.00%)", "Wax (50.00%)"}, row(4).Split(", ").OrderByDescending(Function(s) s))
         Assert.Equal("Yarn (" & Today.AddDays(-91).ToString("dd/MM/yyyy") & ")", row(5))
@@ -134,7 +129,7 @@ Public Class InsightsTests
     Public Sub ThePartyFilterNarrowsTheReportAndClearShowsAllAgain()
         Dim pune = Party(Unique("Pune"), city:="Pune"), nashik = Party(Unique("Nashik"), city:="Nashik")
         Voucher(pune, "Sales", 10, 100) : Voucher(nashik, "Sales", 10, 100)
-        Dim shown = Show("PaymentBehaviour.aspx", New Dictionary(Of String, String) From {{"txtFromDate", Day(20)}})
+        Dim shown = Show(companyNo, "PaymentBehaviour.aspx", New Dictionary(Of String, String) From {{"txtFromDate", Day(20)}})
         Assert.Equal(2, Rows(shown.Page).Count)
         Dim box = shown.Page.Box("Nashik")
         Dim ok = Regex.Match(shown.Page.Html, "name=""([^""]+\$pf\$[^""]+)""[^>]*value=""Ok""|value=""Ok""[^>]*name=""([^""]+\$pf\$[^""]+)""")

@@ -155,6 +155,12 @@ Public Module Site
         Return browser
     End Function
 
+    ''' <summary>The page shown (its Show pressed, with these boxes) for a new user of the company.</summary>
+    Public Function Show(companyNo As Integer, pageName As String, Optional boxes As Dictionary(Of String, String) = Nothing) As (Browser As Browser, Page As Page)
+        Dim browser = OpenCompany(companyNo)
+        Return (browser, browser.Post(browser.Get(pageName), boxes, "btnShow"))
+    End Function
+
     ''' <summary>The report's rows by their first cell that is text (the party or group), cells as text.</summary>
     Public Function Rows(page As Page) As Dictionary(Of String, String())
         Dim result As New Dictionary(Of String, String())
